@@ -101,6 +101,9 @@ Public Class frmCaptionsEditor
             ' form first.
             For i = 0 To _CaptionsArrList.Count - 1 Step 1
                 row = _tblFieldsCaptions.NewRow
+                'Each entry is a field's DataColumn: its name and its caption
+                row("Field") = CType(_CaptionsArrList(i), DataColumn).ColumnName
+                row("Caption") = CType(_CaptionsArrList(i), DataColumn).Caption
                 _tblFieldsCaptions.Rows.Add(row)
             Next
 
@@ -167,7 +170,10 @@ Public Class frmCaptionsEditor
         Dim iRowCount As Object = Me._CaptionsArrList.Count()
         Try
             Dim i As Integer
-            For i = 0 To iRowCount Step 1
+            For i = 0 To iRowCount - 1 Step 1
+                'The same field carries the caption edited in the grid
+                CType(_CaptionsArrList(i), DataColumn).Caption = CStr(Me.grdCaptions.Item(i, 1))
+                CaptionsArrListTmp.Add(_CaptionsArrList(i))
             Next
             GetCaptionsArrListFromGrid = CaptionsArrListTmp
         Catch ex As Exception
