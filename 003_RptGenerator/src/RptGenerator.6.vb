@@ -318,9 +318,9 @@ Partial Public Class RptGenerator
                                 End If
                                 ' This runs even when the value is empty, so the orientation then
                                 ' follows whatever the combo box already shows. The value "1"
-                                ' selects index 0 (Portrait), and any other non-empty value
-                                ' selects index 1 (Landscape).
-                                _PageOrientation = IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.Portrait, clsPrinting.clsPrinting.PageOrientationEnum.Landscape)
+                                ' selects index 0 (Landscape), and any other non-empty value
+                                ' selects index 1 (Portrait).
+                                _PageOrientation = IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.Landscape, clsPrinting.clsPrinting.PageOrientationEnum.Portrait)
                             Case "Περιθώρια Portrait"
                                 PropRpt.Portrait = New System.Drawing.Printing.Margins
                                 ' The Margins object created on the previous line is replaced by

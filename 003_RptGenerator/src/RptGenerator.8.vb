@@ -4,34 +4,6 @@ Imports System.Drawing.Printing
 Partial Public Class [RptGenerator]
     Inherits System.Windows.Forms.UserControl
 
-    Friend WithEvents LblPrintPageProperties As System.Windows.Forms.Label
-    Friend WithEvents LblPrintDateProperties As System.Windows.Forms.Label
-    Friend WithEvents PpvSkeletos As System.Windows.Forms.PrintPreviewControl
-    Friend WithEvents LblDetailLinesProperties As System.Windows.Forms.Label
-    Friend WithEvents LblAutoAAProperties As System.Windows.Forms.Label
-    Friend WithEvents LblTitleProperties As System.Windows.Forms.Label
-    Friend WithEvents PrintDoc As System.Drawing.Printing.PrintDocument
-
-    Private _objReport As clsPrinting.clsPrinting
-    Private _objSkeleton As clsPrinting.clsPrinting
-    Private _objSkeletonTable As DataTable
-    Private _rptTitle As clsPrinting.clsPrinting.TitleStruct
-    Private _rptAutoAA As clsPrinting.clsPrinting.AutoAAStruct
-    Private _rptPrintDate As clsPrinting.clsPrinting.PrintDateStruct
-    Private _rptPrintPageNumber As clsPrinting.clsPrinting.PrintPageNumberStruct
-    Private _rptPensPrinting As clsPrinting.clsPrinting.PensPrintingStruct
-    Private _rptPrintVLineOnLeftMargin As Boolean
-    Private _rptPrintVLineOnrightMargin As Boolean
-    Private _rptVLineOnLeftMargin As clsPrinting.ColumnPrintItem.VerticalLineStruct
-    Private _rptVLineOnRightMargin As clsPrinting.ColumnPrintItem.VerticalLineStruct
-    Private _rptPrintDetailLine As Boolean
-    Private _rptPrintFooterLine As Boolean
-    Private _rptSpaceWidth As Integer
-    Private _rptPrintLineOnFieldsOnly As Boolean
-    Private _rptPrintRemainingVerticalLinesOnMargins As Boolean
-    Private _ZoomSkeleton As Double
-
-
 #Region "Structures"
 
     ''' <summary>
@@ -49,12 +21,6 @@ Partial Public Class [RptGenerator]
         Dim FormatDetails As clsPrinting.ColumnPrintItem
         Dim Signs As String
     End Structure
-
-    Private RptTable() As RptFieldRec
-    Private MaxRptTable As Integer
-    Private _CurrentMargins As clsPrinting.clsPrinting.PageMarginsStruct
-    Private _PageOrientation As clsPrinting.clsPrinting.PageOrientationEnum
-    Private _DisplayMessageWhenFieldIsOverMargin As Boolean
 
 #End Region
 
@@ -277,6 +243,8 @@ Partial Public Class [RptGenerator]
                         ' user setting is.
                         .PrintDetailLines = False
                         PpvSkeletos.Document = _objReport.PrintDoc
+                        ' The document may be the same object as before, so its pages are drawn anew.
+                        PpvSkeletos.InvalidatePreview()
                         PpvSkeletos.Zoom = _ZoomSkeleton
                     Case "DataReportPreview", "DataReportPrint"
                         .PrintDetailLines = _rptPrintDetailLine

@@ -130,6 +130,9 @@ Partial Public Class RptGenerator
     End Sub
 
     Private Sub TxtDecimalsRptField_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtDecimalsRptField.Validating
+        ' Mono's Form.Close validates every child, hidden ones too: a box that shows no field's
+        ' decimals has nothing to check and must not stop the host form from closing.
+        If CurrentPosRptTable < 0 OrElse Not TxtDecimalsRptField.Visible Then Exit Sub
         Try
             ' Empty or non-numeric text makes CInt throw, which is handled in the Catch below.
             Dim Decimals As Integer = CInt(TxtDecimalsRptField.Text)
@@ -436,8 +439,8 @@ Partial Public Class RptGenerator
     ' change orientation
     Private Sub cboOrientation_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOrientation.SelectedIndexChanged
         If cboOrientation.SelectedIndex < 0 Then Exit Sub
-        ' Index 0 means portrait. Every other index means landscape.
-        _PageOrientation = CInt(IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT, clsPrinting.clsPrinting.PageOrientationEnum.LANDSCAPE))
+        ' Index 0 means landscape, listed first as the PageOrientation setter expects. Others: portrait.
+        _PageOrientation = CInt(IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.LANDSCAPE, clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT))
         If _IsFirstTimeLoaded = False Then UpdateSkeleton()
     End Sub
 
