@@ -1,0 +1,348 @@
+Imports System.IO
+Imports System.Linq
+
+''' <summary>
+''' The database jobs through the RptGenerator control as Form1 hosts it, on the sample database
+''' made from stubs/ETAIREIA_XYZ.sql into a working folder of the test's own.
+''' </summary>
+Public Class DatabaseTests
+    Implements IDisposable
+
+#Region " Form1 stand-in "
+    Private ReadOnly _OldDirectory As String = Environment.CurrentDirectory
+    Private ReadOnly _Folder As String
+    Private ReadOnly _Form As Form
+    Private WithEvents RptGenerator1 As RptGenerator.RptGenerator
+    ' The texts Form1 would show in its message box.
+    Private ReadOnly _Errors As New List(Of String)
+    ' The captions of the message boxes met after a file dialog.
+    Private ReadOnly _Messages As New List(Of String)
+
+    Public Sub New()
+        _Folder = Path.Combine(Path.GetTempPath(), "rptdb_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(_Folder)
+        MakeDatabase("ETAIREIA_XYZ.mdb", File.ReadAllText(FindStub("ETAIREIA_XYZ.sql")))
+        Environment.CurrentDirectory = _Folder
+
+        _Form = New Form
+        RptGenerator1 = New RptGenerator.RptGenerator
+        RptGenerator1.DatabaseFileName = ""
+        RptGenerator1.Dock = DockStyle.Fill
+        _Form.ClientSize = New Size(900, 650)
+        _Form.Controls.Add(RptGenerator1)
+        _Form.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        _Form.Dispose()
+        Environment.CurrentDirectory = _OldDirectory
+        Try
+            Directory.Delete(_Folder, True)
+        Catch
+        End Try
+    End Sub
+
+    Private Sub RptGenerator1_OnErrorRptGenerator() Handles RptGenerator1.OnErrorRptGenerator
+        _Errors.Add(RptGenerator1.ErrorMsg)
+    End Sub
+
+    ' "ΒΔ από κώδικα"
+    Private Sub OpenDBFromCode()
+        RptGenerator1.SetFieldVisible("ID", False)
+        RptGenerator1.DatabaseFileName = "ETAIREIA_XYZ.mdb"
+    End Sub
+
+    ' "Πίνακας από κώδικα"
+    Private Sub TableFromCode()
+        RptGenerator1.SetFieldVisible("ID", True)
+        RptGenerator1.TableName = "ΠΕΛΑΤΕΣ"
+    End Sub
+
+    ' "Report αρχείο από κώδικα"
+    Private Sub ReportFromCode()
+        Dim oMargins As clsPrinting.clsPrinting.PageMarginsStruct
+        RptGenerator1.ReportFileName = "πελάτες1.rep"
+        oMargins.Portrait = New System.Drawing.Printing.Margins(30, 290, 50, 350)
+        oMargins.Landscape = New System.Drawing.Printing.Margins(30, 390, 50, 300)
+        RptGenerator1.CurrentMargins = oMargins
+        RptGenerator1.PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.Landscape
+    End Sub
+#End Region
+
+#Region " Helpers "
+    Private Shared Function FindStub(ByVal name As String) As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until File.Exists(Path.Combine(dir, "stubs", name))
+            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return Path.Combine(dir, "stubs", name)
+    End Function
+
+    ' Runs the SQL through the sqlite3 shell into a database file in the working folder.
+    Private Sub MakeDatabase(ByVal name As String, ByVal sql As String)
+        Dim psi As New ProcessStartInfo("sqlite3", """" & Path.Combine(_Folder, name) & """")
+        psi.UseShellExecute = False
+        psi.RedirectStandardInput = True
+        Using p As Process = Process.Start(psi)
+            Dim stdin As New StreamWriter(p.StandardInput.BaseStream, New System.Text.UTF8Encoding(False))
+            stdin.Write(sql)
+            stdin.Close()
+            p.WaitForExit()
+        End Using
+    End Sub
+
+    Private Function Find(Of T As Control)(ByVal name As String, Optional ByVal parent As Control = Nothing) As T
+        Return CType((If(parent, RptGenerator1)).Controls.Find(name, True)(0), T)
+    End Function
+
+    ' Brings up the tab that holds the control, as the user does: a hidden button takes no click.
+    Private Function OnItsTab(Of T As Control)(ByVal ctl As T) As T
+        Dim page As Control = ctl.Parent
+        Do Until TypeOf page Is TabPage
+            page = page.Parent
+        Loop
+        CType(page.Parent, TabControl).SelectedTab = CType(page, TabPage)
+        Return ctl
+    End Function
+
+    Private Sub Click(ByVal name As String)
+        OnItsTab(Find(Of Button)(name)).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Function Items(ByVal name As String) As String()
+        Dim ctl As Control = Find(Of Control)(name)
+        If TypeOf ctl Is ComboBox Then Return CType(ctl, ComboBox).Items.Cast(Of Object).Select(Function(o) CStr(o)).ToArray()
+        Return CType(ctl, ListBox).Items.Cast(Of Object).Select(Function(o) CStr(o)).ToArray()
+    End Function
+
+    ' Clicks the button and, in the file dialog it opens, types the name and presses its OK;
+    ' a message box that follows is closed.
+    Private Sub ClickAndPickFile(ByVal button As String, ByVal fileName As String)
+        ModalDialogs.WhileModal(Sub() Click(button),
+                                Sub(f)
+                                    Dim cbo As ComboBox = f.Controls.OfType(Of ComboBox)().LastOrDefault(Function(c) c.GetType() Is GetType(ComboBox))
+                                    If cbo Is Nothing Then _Messages.Add(f.Text) : f.Close() : Return
+                                    cbo.Text = fileName
+                                    f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                                End Sub)
+    End Sub
+
+    ' One criteria line: field, operator and the value typed or chosen.
+    Private Sub SetCriterion(ByVal line As Integer, ByVal syndesi As String, ByVal field As String, ByVal op As String, ByVal value As String)
+        Dim crit As Control = OnItsTab(Find(Of Control)("CriteriaReport"))
+        If line > 1 Then Find(Of ComboBox)("cboSyndesi" & line - 1, crit).SelectedItem = syndesi
+        Find(Of ComboBox)("cboFields" & line, crit).SelectedItem = field
+        Find(Of ComboBox)("cboOperator" & line, crit).SelectedItem = op
+        Dim bool As ComboBox = Find(Of ComboBox)("cboBoolValue" & line, crit)
+        If bool.Visible Then bool.SelectedItem = value Else Find(Of TextBox)("txtValue" & line, crit).Text = value
+    End Sub
+
+    Private Sub SetSort(ByVal line As Integer, ByVal field As String, ByVal ascending As Boolean)
+        Dim sort As Control = OnItsTab(Find(Of Control)("SortReport"))
+        Find(Of ComboBox)("cboFields" & line, sort).SelectedItem = field
+        Find(Of RadioButton)(If(ascending, "optAsc", "optDesc") & line, sort).Checked = True
+    End Sub
+
+    ' ΠΕΛΑΤΕΣ with all its fields in the report.
+    Private Sub CustomersReport()
+        OpenDBFromCode()
+        TableFromCode()
+        Click("btnTransferAllToReport")
+    End Sub
+
+    ' The report the control last printed or previewed. The preview window draws its rows as
+    ' pictures, so they are read from the report object it prints from.
+    Private Function PreviewReport() As clsPrinting.clsPrinting
+        Return CType(GetType(RptGenerator.RptGenerator).GetField("_objReport", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(RptGenerator1), clsPrinting.clsPrinting)
+    End Function
+
+    ' The print preview button; returns the surname of each row the preview shows, in order.
+    Private Function PreviewSurnames() As String()
+        Dim previews As Integer = ModalDialogs.DismissAll(Sub() Click("btnPrintPreviewReport"))
+        Assert.Equal(1, previews)
+        Dim view As DataView = PreviewReport().DataSource
+        Return view.Cast(Of DataRowView).Select(Function(r) CStr(r("ΕΠΩΝΥΜΟ"))).ToArray()
+    End Function
+#End Region
+
+#Region " Jobs "
+    ' Job 2
+    <Fact>
+    Public Sub OpenButton_ListsTablesThenQueries_AndSelectsTheFirst()
+        ClickAndPickFile("btnOpenDatabase", Path.Combine(_Folder, "ETAIREIA_XYZ.mdb"))
+
+        Assert.Equal({"ΕΙΔΗ", "ΠΕΛΑΤΕΣ", "ΠΕΛΑΤΕΣ_ΑΘΗΝΑΣ"}, Items("cboTables"))
+        Assert.Equal("ΕΙΔΗ", RptGenerator1.TableName)
+        Assert.NotEmpty(Items("LstTableFields"))
+        Assert.Empty(_Errors)
+    End Sub
+
+    ' Job 2, a file that is not a database
+    <Fact>
+    Public Sub OpenButton_FileThatIsNotADatabase_RaisesTheControlsError()
+        File.WriteAllText(Path.Combine(_Folder, "κείμενο.mdb"), "Αυτό δεν είναι βάση δεδομένων")
+
+        ClickAndPickFile("btnOpenDatabase", Path.Combine(_Folder, "κείμενο.mdb"))
+
+        Assert.Equal({"Δεν μπορώ να δημιουργήσω τη λίστα των πινάκων/queries της Βάσης Δεδομένων"}, _Errors)
+        Assert.Empty(Items("cboTables"))
+        Assert.Equal("", RptGenerator1.DatabaseFileName)
+    End Sub
+
+    ' Job 3
+    <Fact>
+    Public Sub BDFromCode_OpensTheSampleDatabase_WithIDHidden()
+        OpenDBFromCode()
+
+        Assert.Equal({"ΕΙΔΗ", "ΠΕΛΑΤΕΣ", "ΠΕΛΑΤΕΣ_ΑΘΗΝΑΣ"}, Items("cboTables"))
+        ' ID hidden; ΦΩΤΟΓΡΑΦΙΑ, a byte array, is of no listed type.
+        Assert.Equal({"ΠΕΡΙΓΡΑΦΗ", "ΤΙΜΗ", "ΑΠΟΘΕΜΑ", "ΔΙΑΘΕΣΙΜΟ"}, Items("LstTableFields"))
+    End Sub
+
+    ' Job 4
+    <Fact>
+    Public Sub TableFromCode_SelectsCustomers_WithIDShown()
+        OpenDBFromCode()
+
+        TableFromCode()
+
+        Assert.Equal("ΠΕΛΑΤΕΣ", Find(Of ComboBox)("cboTables").Text)
+        Assert.Equal({"ID", "ΕΠΩΝΥΜΟ", "ΟΝΟΜΑ", "ΠΟΛΗ", "ΠΑΙΔΙΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ", "ΕΝΕΡΓΟΣ"}, Items("LstTableFields"))
+    End Sub
+
+    ' Job 5
+    <Fact>
+    Public Sub PickingTheQuery_ListsItsFields_WithoutHiddenOnes()
+        OpenDBFromCode()
+
+        Find(Of ComboBox)("cboTables").SelectedItem = "ΠΕΛΑΤΕΣ_ΑΘΗΝΑΣ"
+
+        Assert.Equal("ΠΕΛΑΤΕΣ_ΑΘΗΝΑΣ", RptGenerator1.TableName)
+        Assert.Equal({"ΕΠΩΝΥΜΟ", "ΟΝΟΜΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ"}, Items("LstTableFields"))
+    End Sub
+
+    ' Job 8
+    <Fact>
+    Public Sub Criteria_SelectTheRowsOfThePreview()
+        CustomersReport()
+        SetCriterion(1, "", "ΠΑΙΔΙΑ", ">=", "3")
+        SetCriterion(2, "ή", "ΕΝΕΡΓΟΣ", "=", "Όχι")
+
+        Assert.Equal({"Κωνσταντίνου", "Γεωργίου", "Δημητρίου", "Αλεξίου", "Νικολάου", "Σταματίου", "Θεοδώρου"}, PreviewSurnames())
+    End Sub
+
+    ' Job 9
+    <Fact>
+    Public Sub Sort_OrdersTheRowsOfThePreview()
+        CustomersReport()
+        SetSort(1, "ΠΑΙΔΙΑ", False)
+        SetSort(2, "ΥΠΟΛΟΙΠΟ", True)
+
+        Assert.Equal({"Αλεξίου", "Σταματίου", "Γεωργίου", "Δημητρίου", "Παππάς", "Νικολάου", "Παπαδόπουλος", _
+                      "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Ιωάννου", "Μιχαηλίδης", "Κωνσταντίνου", "Βασιλείου", "Θεοδώρου"}, PreviewSurnames())
+    End Sub
+
+    ' Job 12
+    <Fact>
+    Public Sub PrintPreview_ShowsThePagedReportOfTheRows()
+        CustomersReport()
+        Dim pages As Integer
+        ModalDialogs.WhileModal(Sub() Click("btnPrintPreviewReport"),
+                                Sub(f)
+                                    Dim ppd As PrintPreviewDialog = CType(f, PrintPreviewDialog)
+                                    Dim pc As New Printing.PreviewPrintController
+                                    ppd.Document.PrintController = pc
+                                    ppd.Document.Print()
+                                    pages = pc.GetPreviewPageInfo().Length
+                                    f.Close()
+                                End Sub)
+
+        Assert.True(pages >= 1)
+        Assert.Equal(13, PreviewReport().DataSource.Count)
+    End Sub
+
+    ' Job 14
+    <Fact>
+    Public Sub SaveThenOpen_RestoresTheReport()
+        CustomersReport()
+        Click("btnTransferAllFromReport")
+        Find(Of ListBox)("LstTableFields").SelectedItem = "ΕΠΩΝΥΜΟ"
+        Click("btnTransferToReport")
+        Find(Of ListBox)("LstTableFields").SelectedItem = "ΥΠΟΛΟΙΠΟ"
+        Click("btnTransferToReport")
+        SetCriterion(1, "", "ΠΟΛΗ", "να ισούται με", "Αθήνα")
+        SetSort(1, "ΥΠΟΛΟΙΠΟ", False)
+        Dim rep As String = Path.Combine(_Folder, "δοκιμή.rep")
+
+        ClickAndPickFile("btnSaveReport", rep)
+        RptGenerator1.DatabaseFileName = ""
+        ClickAndPickFile("btnOpenReport", rep)
+
+        Assert.Equal({"Αποθήκευση report"}, _Messages)
+        Assert.Equal("ΠΕΛΑΤΕΣ", RptGenerator1.TableName)
+        Assert.Equal({"ΕΠΩΝΥΜΟ", "ΥΠΟΛΟΙΠΟ"}, Items("LstRptFields"))
+        Assert.Equal({"Γεωργίου", "Μιχαηλίδης", "Παπαδόπουλος"}, PreviewSurnames())
+        Assert.Empty(_Errors)
+    End Sub
+
+    ' Job 14, saving with no database open
+    <Fact>
+    Public Sub Save_WithNoDatabase_RaisesTheControlsError()
+        Dim dialogs As Integer = ModalDialogs.DismissAll(Sub() Click("btnSaveReport"))
+
+        Assert.Equal(0, dialogs)
+        Assert.Equal({"Δεν έχει οριστεί κάποια Βάση Δεδομένων."}, _Errors)
+    End Sub
+
+    ' Job 15
+    <Fact>
+    Public Sub ReportFromCode_LoadsTheReportInLandscapeWithForm1sMargins()
+        CustomersReport()
+        SetCriterion(1, "", "ΕΝΕΡΓΟΣ", "=", "Ναι")
+        ClickAndPickFile("btnSaveReport", Path.Combine(_Folder, "πελάτες1.rep"))
+        RptGenerator1.DatabaseFileName = ""
+
+        ReportFromCode()
+
+        Assert.Equal(8, Items("LstRptFields").Length)
+        Assert.Equal(clsPrinting.clsPrinting.PageOrientationEnum.Landscape, RptGenerator1.PageOrientation)
+        Assert.Equal(New Printing.Margins(30, 390, 50, 300), RptGenerator1.CurrentMargins.Landscape)
+        Assert.Equal(9, PreviewSurnames().Length)
+    End Sub
+
+    ' Job 16
+    <Fact>
+    Public Sub ResetReport_ClearsTheControl()
+        CustomersReport()
+
+        RptGenerator1.DatabaseFileName = ""
+
+        Assert.Empty(Items("cboTables"))
+        Assert.Empty(Items("LstTableFields"))
+        Assert.Empty(Items("LstRptFields"))
+        Assert.Equal("", Find(Of Label)("LblDatabaseName").Text)
+    End Sub
+#End Region
+
+#Region " Jet SQL "
+    <Fact>
+    Public Sub DateCriterion_TypedInTheCulturesFormat_SelectsLaterRows()
+        CustomersReport()
+        SetCriterion(1, "", "ΗΜΕΡΟΜΗΝΙΑ", ">=", New Date(2022, 2, 28).ToShortDateString())
+
+        Assert.Equal({"ΠΑΠΑΝΙΚΟΛΑΟΥ", "Βασιλείου", "Παππάς"}, PreviewSurnames())
+    End Sub
+
+    <Fact>
+    Public Sub TextCriterion_IgnoresTheCaseOfGreekLetters()
+        CustomersReport()
+        SetCriterion(1, "", "ΕΠΩΝΥΜΟ", "να αρχίζει από", "παπ")
+        SetCriterion(2, "ή", "ΠΟΛΗ", "να ισούται με", "ΒΌΛΟΣ")
+
+        Assert.Equal({"Παπαδόπουλος", "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Αλεξίου", "Παππάς"}, PreviewSurnames())
+    End Sub
+#End Region
+
+End Class
