@@ -163,8 +163,8 @@ Partial Public Class [RptGenerator]
         Try
             ' The column list is cleared first so repeated calls don't pile up columns from
             ' earlier runs.
-            If _objReport IsNot Nothing Then _objReport.Columns.Clear()
-            With _objReport
+            If objReport IsNot Nothing Then objReport.Columns.Clear()
+            With objReport
 
                 .DataSource = DatSource
                 .AutoAA = _rptAutoAA
@@ -242,16 +242,17 @@ Partial Public Class [RptGenerator]
                         ' The skeleton only shows the layout, so detail lines are off whatever the
                         ' user setting is.
                         .PrintDetailLines = False
-                        PpvSkeletos.Document = _objReport.PrintDoc
-                        ' The document may be the same object as before, so its pages are drawn anew.
+                        PpvSkeletos.Document = objReport.PrintDoc
+                        ' The pages of the previous skeleton are dropped and the new ones drawn.
                         PpvSkeletos.InvalidatePreview()
+                        PpvSkeletos.Invalidate()
                         PpvSkeletos.Zoom = _ZoomSkeleton
                     Case "DataReportPreview", "DataReportPrint"
                         .PrintDetailLines = _rptPrintDetailLine
                         If whatReport = "DataReportPreview" Then
-                            _objReport.PrintPreview()
+                            objReport.PrintPreview()
                         Else
-                            _objReport.Print()
+                            objReport.Print()
                         End If
                 End Select
             End With

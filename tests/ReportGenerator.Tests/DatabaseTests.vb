@@ -244,6 +244,31 @@ Public Class DatabaseTests
                       "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Ιωάννου", "Μιχαηλίδης", "Κωνσταντίνου", "Βασιλείου", "Θεοδώρου"}, PreviewSurnames())
     End Sub
 
+    ' Job 11
+    <Fact>
+    Public Sub Skeleton_RedrawsFromTheFieldsAndSettings_AlsoAfterAPreview()
+        CustomersReport()
+        ModalDialogs.WhileModal(Sub() Click("btnPrintPreviewReport"),
+                                Sub(f)
+                                    f.Refresh()
+                                    f.Close()
+                                End Sub)
+        Dim skeleton As PrintPreviewControl = Find(Of PrintPreviewControl)("PpvSkeletos")
+        Dim before As Printing.PrintDocument = skeleton.Document
+
+        Dim errors As Integer = ModalDialogs.DismissAll(Sub()
+                                                            OnItsTab(Find(Of CheckBox)("chkAutoAA")).Checked = True
+                                                            skeleton.Refresh()
+                                                        End Sub)
+
+        Dim report As clsPrinting.clsPrinting = CType(GetType(RptGenerator.RptGenerator).GetField("_objSkeleton", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(RptGenerator1), clsPrinting.clsPrinting)
+        Assert.Equal(0, errors)
+        Assert.NotSame(before, skeleton.Document)
+        Assert.Same(report.PrintDoc, skeleton.Document)
+        Assert.True(report.AutoAA.Enabled)
+        Assert.Equal(Items("LstRptFields"), report.Columns.Select(Function(c) c.ColumnName).ToArray())
+    End Sub
+
     ' Job 12
     <Fact>
     Public Sub PrintPreview_ShowsThePagedReportOfTheRows()
