@@ -6,7 +6,7 @@ set -e
 cd "$(dirname "$0")"
 
 setup() {
-    local pkgs="mono-devel libgdiplus xvfb xauth cups printer-driver-cups-pdf sqlite3 fonts-dejavu-core"
+    local pkgs="mono-devel libgdiplus xvfb xauth cups printer-driver-cups-pdf sqlite3 fonts-dejavu-core poppler-utils"
     local missing="" p
     for p in $pkgs; do dpkg -s "$p" >/dev/null 2>&1 || missing="$missing $p"; done
     if [ -n "$missing" ]; then

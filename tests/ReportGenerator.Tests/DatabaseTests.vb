@@ -223,6 +223,38 @@ Public Class DatabaseTests
         Assert.Equal({"ΕΠΩΝΥΜΟ", "ΟΝΟΜΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ"}, Items("LstTableFields"))
     End Sub
 
+    ' Job 6
+    <Fact>
+    Public Sub Fields_MoveIntoAndOutOfTheReport_AndChangeOrder()
+        OpenDBFromCode()
+        TableFromCode()
+        Dim fields As ListBox = Find(Of ListBox)("LstTableFields")
+
+        fields.SelectedItem = "ΠΟΛΗ"
+        Click("btnTransferToReport")
+        fields.SelectedItem = "ΕΠΩΝΥΜΟ"
+        Click("btnTransferToReport")
+        Find(Of ListBox)("LstRptFields").SelectedItem = "ΕΠΩΝΥΜΟ"
+        Click("btnPriorityUp1")
+        Assert.Equal({"ΕΠΩΝΥΜΟ", "ΠΟΛΗ"}, Items("LstRptFields"))
+        Assert.Equal({"ID", "ΟΝΟΜΑ", "ΠΑΙΔΙΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ", "ΕΝΕΡΓΟΣ"}, Items("LstTableFields"))
+
+        Find(Of ListBox)("LstRptFields2").SelectedItem = "ΕΠΩΝΥΜΟ"
+        Click("btnPriorityDown2")
+        Assert.Equal({"ΠΟΛΗ", "ΕΠΩΝΥΜΟ"}, Items("LstRptFields"))
+        Assert.Equal({"ΠΟΛΗ", "ΕΠΩΝΥΜΟ"}, Items("LstRptFields2"))
+
+        Find(Of ListBox)("LstRptFields").SelectedItem = "ΠΟΛΗ"
+        Click("btnTransferFromReport")
+        Assert.Equal({"ΕΠΩΝΥΜΟ"}, Items("LstRptFields"))
+        Click("btnTransferAllToReport")
+        Assert.Equal(8, Items("LstRptFields").Length)
+        Assert.Empty(Items("LstTableFields"))
+        Click("btnTransferAllFromReport")
+        Assert.Empty(Items("LstRptFields2"))
+        Assert.Equal(8, Items("LstTableFields").Length)
+    End Sub
+
     ' Job 8
     <Fact>
     Public Sub Criteria_SelectTheRowsOfThePreview()
@@ -286,6 +318,44 @@ Public Class DatabaseTests
 
         Assert.True(pages >= 1)
         Assert.Equal(13, PreviewReport().DataSource.Count)
+    End Sub
+
+    ' Job 13: the default printer is the cups-pdf queue of run.sh, which writes the job as a PDF.
+    <Fact>
+    Public Sub Print_SendsTheReportToTheDefaultPrinter()
+        CustomersReport()
+        SetCriterion(1, "", "ΠΟΛΗ", "να ισούται με", "Αθήνα")
+        ' The title is taken when its box loses the focus.
+        OnItsTab(Find(Of TextBox)("txtReportTitle")).Focus()
+        Find(Of TextBox)("txtReportTitle").Text = "Πελάτες Αθήνας"
+        Find(Of Button)("btnPrintReport").Focus()
+        Application.DoEvents()
+        Dim pdfFolder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim started As Date = Now.AddSeconds(-1)
+
+        Dim dialogs As Integer = ModalDialogs.DismissAll(Sub() Click("btnPrintReport"))
+
+        Dim text As String = ""
+        For wait As Integer = 1 To 60
+            Dim pdf As FileInfo = If(Directory.Exists(pdfFolder), New DirectoryInfo(pdfFolder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= started).FirstOrDefault(), Nothing)
+            If pdf IsNot Nothing Then
+                Threading.Thread.Sleep(1000)
+                Dim psi As New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -")
+                psi.UseShellExecute = False
+                psi.RedirectStandardOutput = True
+                Using p As Process = Process.Start(psi)
+                    text = p.StandardOutput.ReadToEnd()
+                End Using
+                pdf.Delete()
+                Exit For
+            End If
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.Equal(0, dialogs)
+        Assert.Contains("Πελάτες Αθήνας", text)
+        Assert.Contains("ΕΠΩΝΥΜΟ", text)
+        Assert.Contains("Μιχαηλίδης", text)
+        Assert.DoesNotContain("Αλεξίου", text)
     End Sub
 
     ' Job 14
