@@ -21,7 +21,7 @@ Public Class DatabaseTests
     Public Sub New()
         _Folder = Path.Combine(Path.GetTempPath(), "rptdb_" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(_Folder)
-        MakeDatabase("ETAIREIA_XYZ.mdb", File.ReadAllText(FindStub("ETAIREIA_XYZ.sql")))
+        SampleDatabase.Make(_Folder)
         Environment.CurrentDirectory = _Folder
 
         _Form = New Form
@@ -71,27 +71,6 @@ Public Class DatabaseTests
 #End Region
 
 #Region " Helpers "
-    Private Shared Function FindStub(ByVal name As String) As String
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(dir, "stubs", name))
-            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        Return Path.Combine(dir, "stubs", name)
-    End Function
-
-    ' Runs the SQL through the sqlite3 shell into a database file in the working folder.
-    Private Sub MakeDatabase(ByVal name As String, ByVal sql As String)
-        Dim psi As New ProcessStartInfo("sqlite3", """" & Path.Combine(_Folder, name) & """")
-        psi.UseShellExecute = False
-        psi.RedirectStandardInput = True
-        Using p As Process = Process.Start(psi)
-            Dim stdin As New StreamWriter(p.StandardInput.BaseStream, New System.Text.UTF8Encoding(False))
-            stdin.Write(sql)
-            stdin.Close()
-            p.WaitForExit()
-        End Using
-    End Sub
-
     Private Function Find(Of T As Control)(ByVal name As String, Optional ByVal parent As Control = Nothing) As T
         Return CType((If(parent, RptGenerator1)).Controls.Find(name, True)(0), T)
     End Function

@@ -62,23 +62,10 @@ Public Class RptGeneratorTests
         Application.DoEvents()
     End Sub
 
-    ' ΠΕΛΑΤΕΣ of the sample database, made with the sqlite3 shell, with the field in the report
+    ' ΠΕΛΑΤΕΣ of the sample database with the field in the report
     ' and chosen on the field-properties tab.
     Private Sub CustomerField(ByVal field As String)
-        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
-        Do Until File.Exists(Path.Combine(dir, "stubs", "ETAIREIA_XYZ.sql"))
-            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
-        Loop
-        Dim db As String = Path.Combine(_Folder, "ETAIREIA_XYZ.mdb")
-        Dim psi As New ProcessStartInfo("sqlite3", """" & db & """")
-        psi.UseShellExecute = False
-        psi.RedirectStandardInput = True
-        Using p As Process = Process.Start(psi)
-            Dim stdin As New StreamWriter(p.StandardInput.BaseStream, New System.Text.UTF8Encoding(False))
-            stdin.Write(File.ReadAllText(Path.Combine(dir, "stubs", "ETAIREIA_XYZ.sql")))
-            stdin.Close()
-            p.WaitForExit()
-        End Using
+        Dim db As String = SampleDatabase.Make(_Folder)
 
         RptGenerator1.DatabaseFileName = db
         RptGenerator1.TableName = "ΠΕΛΑΤΕΣ"
