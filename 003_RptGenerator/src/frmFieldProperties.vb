@@ -44,6 +44,7 @@ Public Class frmFieldProperties
                 _rptField.SampleText = .SampleText
                 _rptField.DetailFormat.ContentFormatType = .DetailFormat.ContentFormatType
                 _rptField.DetailFormat.ContentFormat = .DetailFormat.ContentFormat
+                _rptField.DetailFormat.BooleanTranslateFormat = .DetailFormat.BooleanTranslateFormat
             End With
         End Set
     End Property

@@ -124,6 +124,20 @@ Public Class RptGeneratorTests
         Assert.Equal({"Λάθος αριθμός δεκαδικών ψηφίων"}, captions)
     End Sub
 
+    ' Job 7, the boolean translation through the format dialog
+    <Fact>
+    Public Sub BooleanTranslation_IsKeptThroughTheFormatDialog()
+        CustomerField("ΕΝΕΡΓΟΣ")
+        Find(Of ComboBox)("cboBooleanTranslate").SelectedIndex = 1   ' Ναι/Όχι
+
+        ModalDialogs.WhileModal(Sub() Click("btnFormat"), Sub(f) Click("btnOK", f))
+        ShowTab(4)
+        ModalDialogs.DismissAll(Sub() Click("btnPrintPreviewReport"))
+
+        Dim report As clsPrinting.clsPrinting = CType(GetType(RptGenerator.RptGenerator).GetField("_objReport", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(RptGenerator1), clsPrinting.clsPrinting)
+        Assert.Equal(clsPrinting.FormatPrint.BooleanTranslateEnum.NaiOxi, report.Columns(0).DetailFormat.BooleanTranslateFormat)
+    End Sub
+
     ' Job 10: the margins dialog edits the margins of the orientation set through PageOrientation.
     <Fact>
     Public Sub MarginsDialog_OKKeepsTheEditedLandscapeMargins_CancelChangesNothing()
