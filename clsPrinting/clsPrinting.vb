@@ -103,7 +103,7 @@ Public Class clsPrinting
     ''' The margin lines run down to the footer even where the rows of the last page end.
     ''' </summary>
     Public Property PrintRemainingVerticalLinesOnMargins As Boolean = False
-    ''' <summary>The space between two columns.</summary>
+    ''' <summary>The space between two columns, in points.</summary>
     Public Property SpaceWidth As Integer = 10
     Public Property DisplayMessageWhenFieldIsOverMargin As Boolean = False
 
@@ -206,26 +206,23 @@ Public Class clsPrinting
 
     ''' <summary>
     ''' Every print (preview, skeleton or printer) starts again from the first row and page, in the
-    ''' current orientation and its margins.
+    ''' current orientation and its margins. Mono lays out a landscape page wrongly (its preview
+    ''' image and MarginBounds keep the portrait paper, and CUPS turns the printed pages after the
+    ''' first), so a landscape page is previewed and printed on the paper turned on its side.
     ''' </summary>
     Private Sub _PrintDoc_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles _PrintDoc.BeginPrint
         _CurrentRow = 0
         _PageIndex = 0
         With _PrintDoc.DefaultPageSettings
-            .Landscape = (PageOrientation = PageOrientationEnum.Landscape)
-            .Margins = IIf(.Landscape, PageMarginsCurrent.Landscape, PageMarginsCurrent.Portrait)
-        End With
-    End Sub
-
-    ''' <summary>
-    ''' Mono's preview draws each page on an image of the paper's portrait size, so a landscape
-    ''' page is previewed on the paper turned on its side.
-    ''' </summary>
-    Private Sub _PrintDoc_QueryPageSettings(ByVal sender As Object, ByVal e As QueryPageSettingsEventArgs) Handles _PrintDoc.QueryPageSettings
-        With e.PageSettings
-            If .Landscape And _PrintDoc.PrintController.IsPreview Then
-                .PaperSize = New PaperSize(.PaperSize.PaperName, .PaperSize.Height, .PaperSize.Width)
-                .Landscape = False
+            Dim Across As Integer = Math.Min(.PaperSize.Width, .PaperSize.Height)
+            Dim Down As Integer = Math.Max(.PaperSize.Width, .PaperSize.Height)
+            .Landscape = False
+            If PageOrientation = PageOrientationEnum.Landscape Then
+                .PaperSize = New PaperSize(.PaperSize.PaperName, Down, Across)
+                .Margins = PageMarginsCurrent.Landscape
+            Else
+                .PaperSize = New PaperSize(.PaperSize.PaperName, Across, Down)
+                .Margins = PageMarginsCurrent.Portrait
             End If
         End With
     End Sub
@@ -235,21 +232,29 @@ Public Class clsPrinting
         Dim NbrOfRows As Integer = If(DataSource Is Nothing, 0, DataSource.Count)
         Dim i, r As Integer
 
-        ' k turns hundredths of an inch into the units the page is drawn in: hundredths on the
-        ' preview, points on the printer, because Mono's printing places text in points whatever
-        ' the PageUnit is.
-        Dim k As Single = 1
-        If Not _PrintDoc.PrintController.IsPreview Then
+        ' The page is drawn in 1/96 of an inch, k of them to a hundredth of an inch. Mono draws an
+        ' n-point font n x 96 / 72 units big whatever the unit, as on a 96 dpi screen, so in these
+        ' units text has its point size, on the preview (drawn in hundredths) as on the printer
+        ' (drawn in points); font heights are taken at 96 dpi to match. Every page of a print gets
+        ' the same Graphics, so the scale is set anew on each.
+        Dim k As Single = 0.96
+        g.ResetTransform()
+        If _PrintDoc.PrintController.IsPreview Then
+            g.ScaleTransform(1 / k, 1 / k)
+        Else
             g.PageUnit = GraphicsUnit.Point
-            k = 0.72
+            g.ScaleTransform(0.75, 0.75)
         End If
         Dim mb As New RectangleF(e.MarginBounds.Left * k, e.MarginBounds.Top * k, e.MarginBounds.Width * k, e.MarginBounds.Height * k)
-        Dim Space As Single = SpaceWidth * k
+        ' SpaceWidth is in points.
+        Dim Space As Single = SpaceWidth / 0.72 * k
         Dim HeadFootLineHeight As Single = PensPrinting.PenForHeadFootLineHeight * k
         Dim DetailLineHeight As Single = PensPrinting.PenForDetailLineHeight * k
 
         ' Columns, their left edges and widths; the Α/Α column comes first. A column that does
-        ' not fit before the right margin is flagged and left out.
+        ' not fit before the right margin is flagged and left out. The widths are measured at ten
+        ' times the scale: Mono's preview fits text to its pixels, and so measures it narrower than
+        ' the printer does, unless the pixels are small.
         Dim AllColumns As New List(Of ColumnPrintItem)
         Dim PrintColumns As New List(Of ColumnPrintItem)
         Dim ColumnLeft As New List(Of Single)
@@ -259,6 +264,8 @@ Public Class clsPrinting
         Dim w As Single
         If AutoAA.Enabled Then AllColumns.Add(AutoAA.Details)
         AllColumns.AddRange(Columns)
+        Dim Unscaled As Drawing2D.GraphicsState = g.Save()
+        g.ScaleTransform(10, 10)
         For Each col As ColumnPrintItem In AllColumns
             If col.MeasureColumnWidth = ColumnPrintItem.MeasureColumnWidthEnum.SampleText Then
                 w = g.MeasureString(col.SampleText, col.DetailFormat.Font).Width
@@ -276,6 +283,7 @@ Public Class clsPrinting
             End If
             x += w + Space
         Next
+        g.Restore(Unscaled)
         If _PageIndex = 0 And DisplayMessageWhenFieldIsOverMargin And OverMargin.Length > 0 Then
             MsgBox("Τα παρακάτω πεδία ξεπερνούν το δεξί περιθώριο της σελίδας και δεν θα εκτυπωθούν:" & OverMargin, _
                    MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Εκτύπωση report")
@@ -283,17 +291,17 @@ Public Class clsPrinting
 
         ' Heights of the parts of the page.
         Dim TitleHeight As Single = 0
-        If Not String.IsNullOrEmpty(Title.Title) Then TitleHeight = Title.TitleFormat.Font.GetHeight(g)
+        If Not String.IsNullOrEmpty(Title.Title) Then TitleHeight = Title.TitleFormat.Font.GetHeight(96)
         Dim HeaderHeight As Single = 0
         Dim RowHeight As Single = 0
         For Each col As ColumnPrintItem In PrintColumns
-            HeaderHeight = Math.Max(HeaderHeight, col.HeaderFormat.Font.GetHeight(g))
-            RowHeight = Math.Max(RowHeight, col.DetailFormat.Font.GetHeight(g))
+            HeaderHeight = Math.Max(HeaderHeight, col.HeaderFormat.Font.GetHeight(96))
+            RowHeight = Math.Max(RowHeight, col.DetailFormat.Font.GetHeight(96))
         Next
         If PrintDetailLines Then RowHeight += DetailLineHeight
         Dim FooterHeight As Single = 0
-        If PrintDate.Enabled Then FooterHeight = PrintDate.DateFormat.Font.GetHeight(g)
-        If PrintPageNumber.Enabled Then FooterHeight = Math.Max(FooterHeight, PrintPageNumber.PageNumberFormat.Font.GetHeight(g))
+        If PrintDate.Enabled Then FooterHeight = PrintDate.DateFormat.Font.GetHeight(96)
+        If PrintPageNumber.Enabled Then FooterHeight = Math.Max(FooterHeight, PrintPageNumber.PageNumberFormat.Font.GetHeight(96))
         Dim FooterTop As Single = mb.Bottom - FooterHeight
         Dim DetailBottom As Single = FooterTop
         If PrintFooterLine Then DetailBottom -= HeadFootLineHeight

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Linq
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' The database jobs through the RptGenerator control as Form1 hosts it, on the sample database
@@ -300,15 +301,15 @@ Public Class DatabaseTests
     End Sub
 
     ' Job 13: the default printer is the cups-pdf queue of run.sh, which writes the job as a PDF.
+    ' A landscape report of two pages: each page landscape, its text at its point size, all
+    ' eight columns.
     <Fact>
     Public Sub Print_SendsTheReportToTheDefaultPrinter()
+        Dim oMargins As clsPrinting.clsPrinting.PageMarginsStruct
         CustomersReport()
-        SetCriterion(1, "", "ΠΟΛΗ", "να ισούται με", "Αθήνα")
-        ' The title is taken when its box loses the focus.
-        OnItsTab(Find(Of TextBox)("txtReportTitle")).Focus()
-        Find(Of TextBox)("txtReportTitle").Text = "Πελάτες Αθήνας"
-        Find(Of Button)("btnPrintReport").Focus()
-        Application.DoEvents()
+        oMargins.Portrait = New Printing.Margins(50, 50, 50, 50)
+        oMargins.Landscape = New Printing.Margins(30, 30, 300, 380)
+        RptGenerator1.CurrentMargins = oMargins
         Dim pdfFolder As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim started As Date = Now.AddSeconds(-1)
 
@@ -319,7 +320,7 @@ Public Class DatabaseTests
             Dim pdf As FileInfo = If(Directory.Exists(pdfFolder), New DirectoryInfo(pdfFolder).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= started).FirstOrDefault(), Nothing)
             If pdf IsNot Nothing Then
                 Threading.Thread.Sleep(1000)
-                Dim psi As New ProcessStartInfo("pdftotext", "-layout """ & pdf.FullName & """ -")
+                Dim psi As New ProcessStartInfo("pdftotext", "-bbox """ & pdf.FullName & """ -")
                 psi.UseShellExecute = False
                 psi.RedirectStandardOutput = True
                 Using p As Process = Process.Start(psi)
@@ -331,10 +332,11 @@ Public Class DatabaseTests
             Threading.Thread.Sleep(500)
         Next
         Assert.Equal(0, dialogs)
-        Assert.Contains("Πελάτες Αθήνας", text)
-        Assert.Contains("ΕΠΩΝΥΜΟ", text)
-        Assert.Contains("Μιχαηλίδης", text)
-        Assert.DoesNotContain("Αλεξίου", text)
+        Assert.Equal({"841 x 595", "841 x 595"}, Regex.Matches(text, "<page width=""(\d+)\.\d+"" height=""(\d+)").Cast(Of Match).Select(Function(m) m.Groups(1).Value & " x " & m.Groups(2).Value))
+        Assert.Contains(">ΕΝΕΡΓΟΣ<", text)
+        ' The detail text is 9 points high.
+        Dim word As Match = Regex.Match(text, "yMin=""([\d.]+)"" xMax=""[\d.]+"" yMax=""([\d.]+)"">Μιχαηλίδης<")
+        Assert.InRange(Val(word.Groups(2).Value) - Val(word.Groups(1).Value), 8, 10)
     End Sub
 
     ' Job 14
