@@ -542,6 +542,8 @@ Partial Class RptGenerator
         Me.CriteriaReport.Name = "CriteriaReport"
         Me.CriteriaReport.Size = New System.Drawing.Size(456, 168)
         Me.CriteriaReport.TabIndex = 0
+        Me.CriteriaReport.VisibleBtnCancel = False
+        Me.CriteriaReport.VisibleBtnOK = False
         '
         'TabPage4
         '
@@ -558,6 +560,8 @@ Partial Class RptGenerator
         Me.SortReport.Name = "SortReport"
         Me.SortReport.Size = New System.Drawing.Size(288, 256)
         Me.SortReport.TabIndex = 0
+        Me.SortReport.VisibleBtnCancel = False
+        Me.SortReport.VisibleBtnOK = False
         '
         'TabPage5
         '
