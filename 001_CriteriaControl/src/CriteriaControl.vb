@@ -1266,9 +1266,9 @@ Public Class CriteriaControl
                _CriteriaArrayListItem.Value = txtValue.Text
             Else
                ' An invalid value stops the build. Lines already added stay in the string and the
-               ' list, and focus returns to the offending box.
+               ' list, and focus returns to the offending box when it can take it.
                MsgBox("Δεν δώσατε έγκυρη τιμή για το πεδίο " & cboField.Text, MsgBoxStyle.Exclamation, "Λάθος τιμή")
-               txtValue.Select()
+               If txtValue.CanSelect Then txtValue.Select()
                Return False
             End If
          ElseIf colDataType = "SYSTEM.DATETIME" Then
@@ -1284,7 +1284,7 @@ Public Class CriteriaControl
                _CriteriaArrayListItem.Value = txtValue.Text
             Else
                MsgBox("Δεν δώσατε έγκυρη τιμή για το πεδίο " & cboField.Text, MsgBoxStyle.Exclamation, "Λάθος τιμή")
-               txtValue.Select()
+               If txtValue.CanSelect Then txtValue.Select()
                Return False
             End If
          ElseIf colDataType = "SYSTEM.CHAR" Or _

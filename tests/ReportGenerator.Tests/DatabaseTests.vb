@@ -244,6 +244,19 @@ Public Class DatabaseTests
         Assert.Equal({"Κωνσταντίνου", "Γεωργίου", "Δημητρίου", "Αλεξίου", "Νικολάου", "Σταματίου", "Θεοδώρου"}, PreviewSurnames())
     End Sub
 
+    ' Job 8, a value the field does not take: the message shows once and the value can be mended.
+    <Fact>
+    Public Sub Criteria_AfterAnInvalidValue_TheCorrectedValueSelectsTheRows_AndTheFormCloses()
+        CustomersReport()
+        SetCriterion(1, "", "ΥΠΟΛΟΙΠΟ", ">=", "abc")
+        Assert.Equal(2, ModalDialogs.DismissAll(Sub() Click("btnPrintPreviewReport")))
+
+        Assert.Equal(0, ModalDialogs.DismissAll(Sub() SetCriterion(1, "", "ΥΠΟΛΟΙΠΟ", ">=", "2000")))
+        Assert.Equal({"Γεωργίου", "Αλεξίου", "Θεοδώρου"}, PreviewSurnames())
+        Assert.Equal(0, ModalDialogs.DismissAll(Sub() _Form.Close()))
+        Assert.True(_Form.IsDisposed)
+    End Sub
+
     ' Job 9
     <Fact>
     Public Sub Sort_OrdersTheRowsOfThePreview()
