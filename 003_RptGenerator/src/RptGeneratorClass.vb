@@ -577,8 +577,8 @@ Partial Public Class RptGenerator
         Try
             ' The Jet 4.0 OLE DB provider exists only as a 32-bit component, so the host process
             ' must run as 32-bit for this to open.
-            _objConn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DBPath)
-            With _objConn
+            Dim objConn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & DBPath)
+            With objConn
                 .Open()
                 ' The restriction array is catalog, schema, table name and table type. "TABLE"
                 ' returns user tables, and "VIEW" returns saved Access queries reported as views.
@@ -588,6 +588,7 @@ Partial Public Class RptGenerator
                 ' right away.
                 .Close()
             End With
+            _objConn = objConn
             Return True
         Catch
             Return False

@@ -170,6 +170,18 @@ Public Class DatabaseTests
         Assert.Equal("", RptGenerator1.DatabaseFileName)
     End Sub
 
+    ' Job 2, a file that is not a database after a good one: the open database stays usable.
+    <Fact>
+    Public Sub OpenButton_FileThatIsNotADatabase_KeepsTheOpenDatabase()
+        OpenDBFromCode()
+        File.WriteAllText(Path.Combine(_Folder, "κείμενο.mdb"), "Αυτό δεν είναι βάση δεδομένων")
+        ClickAndPickFile("btnOpenDatabase", Path.Combine(_Folder, "κείμενο.mdb"))
+
+        Find(Of ComboBox)("cboTables").SelectedItem = "ΠΕΛΑΤΕΣ_ΑΘΗΝΑΣ"
+
+        Assert.Equal({"ΕΠΩΝΥΜΟ", "ΟΝΟΜΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ"}, Items("LstTableFields"))
+    End Sub
+
     ' Job 3
     <Fact>
     Public Sub BDFromCode_OpensTheSampleDatabase_WithIDHidden()
