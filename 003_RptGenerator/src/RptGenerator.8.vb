@@ -84,6 +84,7 @@ Partial Public Class [RptGenerator]
         ' built.
         If MaxRptTable < 0 Then
             PpvSkeletos.Document = Nothing
+            PpvSkeletos.InvalidatePreview()
             Exit Sub
         End If
 
