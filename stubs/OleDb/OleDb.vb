@@ -3,7 +3,7 @@
 ' work to SQLite through Mono.Data.Sqlite: the file named by "Data Source=" is opened as an
 ' SQLite database (the sample ETAIREIA_XYZ.mdb is made from stubs/ETAIREIA_XYZ.sql at build).
 ' Of Jet's SQL it carries over only what SQLite reads otherwise: #date# literals, and text
-' compared with = and LIKE without regard to case, Greek letters included.
+' compared with = and LIKE and sorted by ORDER BY without regard to case, Greek letters included.
 ' RptGenerator.vbproj compiles this file into RptGenerator itself when not on Windows.
 
 Imports System.IO
@@ -116,9 +116,10 @@ Namespace Global.System.Data.OleDb
 
         ' Jet's SQL as SQLite reads it. Outside quotes and brackets, #date# (written in the current
         ' culture's format) becomes the date text as stored, 'yyyy-MM-dd' (with the time if it
-        ' has one); each text literal takes the JETNOCASE collation so = and <> ignore case.
+        ' has one); each text literal takes the JETNOCASE collation so = and <> ignore case, and so
+        ' does each term of the ORDER BY clause at the end, before its ASC or DESC.
         Private Shared Function JetSql(ByVal Sql As String) As String
-            Return Regex.Replace(Sql, "'(?:[^']|'')*'|\[[^\]]*\]|""[^""]*""|#([^#]*)#", _
+            Return Regex.Replace(Sql, "'(?:[^']|'')*'|\[[^\]]*\]|""[^""]*""|#([^#]*)#|\b(?i:order\s+by\s).*", _
                 Function(m As Match) As String
                     Select Case m.Value.Chars(0)
                         Case "'"c
@@ -126,6 +127,8 @@ Namespace Global.System.Data.OleDb
                         Case "#"c
                             Dim d As Date = Date.Parse(m.Groups(1).Value, Globalization.CultureInfo.CurrentCulture)
                             Return "'" & d.ToString(If(d.TimeOfDay.Ticks = 0, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss"), Globalization.CultureInfo.InvariantCulture) & "'"
+                        Case "o"c, "O"c
+                            Return Regex.Replace(m.Value, "([^,]+?)(\s+(?:ASC|DESC))?(?=\s*(?:,|$))", "$1 COLLATE JETNOCASE$2", RegexOptions.IgnoreCase)
                         Case Else
                             Return m.Value
                     End Select

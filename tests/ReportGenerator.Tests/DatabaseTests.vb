@@ -269,15 +269,15 @@ Public Class DatabaseTests
         Assert.True(_Form.IsDisposed)
     End Sub
 
-    ' Job 9
+    ' Job 9: two fields; text sorts without regard to case, as in Jet.
     <Fact>
     Public Sub Sort_OrdersTheRowsOfThePreview()
         CustomersReport()
-        SetSort(1, "ΠΑΙΔΙΑ", False)
-        SetSort(2, "ΥΠΟΛΟΙΠΟ", True)
+        SetSort(1, "ΕΠΩΝΥΜΟ", True)
+        SetSort(2, "ΥΠΟΛΟΙΠΟ", False)
 
-        Assert.Equal({"Αλεξίου", "Σταματίου", "Γεωργίου", "Δημητρίου", "Παππάς", "Νικολάου", "Παπαδόπουλος", _
-                      "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Ιωάννου", "Μιχαηλίδης", "Κωνσταντίνου", "Βασιλείου", "Θεοδώρου"}, PreviewSurnames())
+        Assert.Equal({"Αλεξίου", "Βασιλείου", "Γεωργίου", "Δημητρίου", "Θεοδώρου", "Ιωάννου", "Κωνσταντίνου", _
+                      "Μιχαηλίδης", "Νικολάου", "Παπαδόπουλος", "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Παππάς", "Σταματίου"}, PreviewSurnames())
     End Sub
 
     ' Job 11
