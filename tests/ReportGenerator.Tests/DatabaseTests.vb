@@ -171,6 +171,18 @@ Public Class DatabaseTests
         Assert.Equal("", RptGenerator1.DatabaseFileName)
     End Sub
 
+    ' Job 2, a file that is not a database after a good one: the open database stays usable.
+    <Fact>
+    Public Sub OpenButton_FileThatIsNotADatabase_KeepsTheOpenDatabase()
+        OpenDBFromCode()
+        File.WriteAllText(Path.Combine(_Folder, "κείμενο.mdb"), "Αυτό δεν είναι βάση δεδομένων")
+        ClickAndPickFile("btnOpenDatabase", Path.Combine(_Folder, "κείμενο.mdb"))
+
+        Find(Of ComboBox)("cboTables").SelectedItem = "ΠΕΛΑΤΕΣ_ΑΘΗΝΑΣ"
+
+        Assert.Equal({"ΕΠΩΝΥΜΟ", "ΟΝΟΜΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ"}, Items("LstTableFields"))
+    End Sub
+
     ' Job 3
     <Fact>
     Public Sub BDFromCode_OpensTheSampleDatabase_WithIDHidden()
@@ -245,15 +257,28 @@ Public Class DatabaseTests
         Assert.Equal({"Κωνσταντίνου", "Γεωργίου", "Δημητρίου", "Αλεξίου", "Νικολάου", "Σταματίου", "Θεοδώρου"}, PreviewSurnames())
     End Sub
 
-    ' Job 9
+    ' Job 8, a value the field does not take: the message shows once and the value can be mended.
+    <Fact>
+    Public Sub Criteria_AfterAnInvalidValue_TheCorrectedValueSelectsTheRows_AndTheFormCloses()
+        CustomersReport()
+        SetCriterion(1, "", "ΥΠΟΛΟΙΠΟ", ">=", "abc")
+        Assert.Equal(2, ModalDialogs.DismissAll(Sub() Click("btnPrintPreviewReport")))
+
+        Assert.Equal(0, ModalDialogs.DismissAll(Sub() SetCriterion(1, "", "ΥΠΟΛΟΙΠΟ", ">=", "2000")))
+        Assert.Equal({"Γεωργίου", "Αλεξίου", "Θεοδώρου"}, PreviewSurnames())
+        Assert.Equal(0, ModalDialogs.DismissAll(Sub() _Form.Close()))
+        Assert.True(_Form.IsDisposed)
+    End Sub
+
+    ' Job 9: two fields; text sorts without regard to case, as in Jet.
     <Fact>
     Public Sub Sort_OrdersTheRowsOfThePreview()
         CustomersReport()
-        SetSort(1, "ΠΑΙΔΙΑ", False)
-        SetSort(2, "ΥΠΟΛΟΙΠΟ", True)
+        SetSort(1, "ΕΠΩΝΥΜΟ", True)
+        SetSort(2, "ΥΠΟΛΟΙΠΟ", False)
 
-        Assert.Equal({"Αλεξίου", "Σταματίου", "Γεωργίου", "Δημητρίου", "Παππάς", "Νικολάου", "Παπαδόπουλος", _
-                      "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Ιωάννου", "Μιχαηλίδης", "Κωνσταντίνου", "Βασιλείου", "Θεοδώρου"}, PreviewSurnames())
+        Assert.Equal({"Αλεξίου", "Βασιλείου", "Γεωργίου", "Δημητρίου", "Θεοδώρου", "Ιωάννου", "Κωνσταντίνου", _
+                      "Μιχαηλίδης", "Νικολάου", "Παπαδόπουλος", "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Παππάς", "Σταματίου"}, PreviewSurnames())
     End Sub
 
     ' Job 11
