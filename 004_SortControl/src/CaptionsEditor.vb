@@ -88,9 +88,6 @@ Public Class frmCaptionsEditor
             With colCaption
                 .DataType = Type.GetType("System.String")
                 .ColumnName = "Caption"
-                ' No two rows may share a caption; a duplicate raises a constraint error when the
-                ' row is committed.
-                .Unique = True
             End With
             _tblFieldsCaptions.Columns.Add(colCaption)
             colCaption = Nothing
@@ -184,8 +181,8 @@ Public Class frmCaptionsEditor
 
     ''' <summary>
     ''' Cancelling Validating keeps focus in the grid, so the user cannot leave it while the current
-    ''' row's caption is DBNull, empty or only spaces. A grid with no current row (index below 0) is
-    ''' not checked.
+    ''' row's caption is DBNull, empty or only spaces, or while two rows share a caption. A grid with
+    ''' no current row (index below 0) is not checked.
     ''' </summary>
     Private Sub grdCaptions_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles grdCaptions.Validating
         'If the user did not supply a name for each field we issue a warning
@@ -199,6 +196,18 @@ Public Class frmCaptionsEditor
                 e.Cancel = True
             Else
                 e.Cancel = False
+                'No two fields may share a caption: name the field of the pair the user is not on
+                Dim i, j As Integer
+                For i = 0 To _tblFieldsCaptions.Rows.Count - 1
+                    For j = i + 1 To _tblFieldsCaptions.Rows.Count - 1
+                        If UCase(.Item(i, 1).ToString) = UCase(.Item(j, 1).ToString) Then
+                            If i = .CurrentRowIndex Then i = j
+                            MsgBox("Το caption υπάρχει ήδη για το πεδίο " & .Item(i, 0), MsgBoxStyle.Exclamation, "Προειδοποίηση")
+                            e.Cancel = True
+                            Return
+                        End If
+                    Next
+                Next
             End If
         End With
     End Sub

@@ -95,4 +95,33 @@ Public Class CaptionsEditorTests
         Assert.Equal("Κωδικός", CType(result(0), DataColumn).Caption)
     End Sub
 
+    <Fact>
+    Public Sub OK_AfterADuplicateCaptionIsRefusedAndCorrected_ReturnsTheCorrectedCaption()
+        Dim value As ArrayList = Captions()
+        Dim messages As Integer
+        Dim refused As Boolean
+        ' Should the click on OK never get through, this closes the dialog, so the test fails and does not hang.
+        Dim watchdog As New Timer With {.Interval = 10000}
+        AddHandler watchdog.Tick, Sub() Application.OpenForms(Application.OpenForms.Count - 1).Close()
+        watchdog.Start()
+
+        ' Once the grid refuses the duplicate the user corrects it, and OK returns the captions.
+        Dim result As ArrayList = EditCaptions(value, Function(grd)
+                                                          grd.Item(0, 1) = "Επωνυμία"
+                                                          AddHandler grd.Validating, Sub(s, e)
+                                                                                         If e.Cancel Then
+                                                                                             refused = True
+                                                                                             grd.Item(0, 1) = "Κωδικός πελάτη"
+                                                                                         End If
+                                                                                     End Sub
+                                                          Return "btnOK"
+                                                      End Function, messages)
+        watchdog.Dispose()
+
+        Assert.Equal(1, messages)
+        Assert.True(refused)
+        Assert.Equal("Κωδικός πελάτη", CType(result(0), DataColumn).Caption)
+        Assert.Equal("Επωνυμία", CType(result(1), DataColumn).Caption)
+    End Sub
+
 End Class
