@@ -274,11 +274,11 @@ Public Class DatabaseTests
     <Fact>
     Public Sub Sort_OrdersTheRowsOfThePreview()
         CustomersReport()
-        SetSort(1, "ΕΠΩΝΥΜΟ", True)
-        SetSort(2, "ΥΠΟΛΟΙΠΟ", False)
+        SetSort(1, "ΕΝΕΡΓΟΣ", False)
+        SetSort(2, "ΕΠΩΝΥΜΟ", True)
 
-        Assert.Equal({"Αλεξίου", "Βασιλείου", "Γεωργίου", "Δημητρίου", "Θεοδώρου", "Ιωάννου", "Κωνσταντίνου", _
-                      "Μιχαηλίδης", "Νικολάου", "Παπαδόπουλος", "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Παππάς", "Σταματίου"}, PreviewSurnames())
+        Assert.Equal({"Αλεξίου", "Βασιλείου", "Γεωργίου", "Ιωάννου", "Μιχαηλίδης", "Παπαδόπουλος", "ΠΑΠΑΝΙΚΟΛΑΟΥ", _
+                      "Παππάς", "Σταματίου", "Δημητρίου", "Θεοδώρου", "Κωνσταντίνου", "Νικολάου"}, PreviewSurnames())
     End Sub
 
     ' Job 11
