@@ -201,8 +201,7 @@ Public Class frmCaptionsEditor
                 For i = 0 To _tblFieldsCaptions.Rows.Count - 1
                     For j = i + 1 To _tblFieldsCaptions.Rows.Count - 1
                         If UCase(.Item(i, 1).ToString) = UCase(.Item(j, 1).ToString) Then
-                            If i = .CurrentRowIndex Then i = j
-                            MsgBox("Το caption υπάρχει ήδη για το πεδίο " & .Item(i, 0), MsgBoxStyle.Exclamation, "Προειδοποίηση")
+                            MsgBox("Το caption υπάρχει ήδη για το πεδίο " & .Item(If(i = .CurrentRowIndex, j, i), 0), MsgBoxStyle.Exclamation, "Προειδοποίηση")
                             e.Cancel = True
                             Return
                         End If
