@@ -1258,9 +1258,10 @@ Public Class CriteriaControl
             colDataType = "SYSTEM.DECIMAL" Or _
             colDataType = "SYSTEM.DOUBLE" Then
             If CheckValid(cboField, txtValue) Then
-               ' Numbers are written as typed once IsNumeric accepts them. For example, field
-               ' Price, operator ">=" and text 10 give "Price >= 10".
-               strCriteriaAND = fieldName & " " & cboOperator.Text & " " & txtValue.Text
+               ' Numbers are read in the current culture, as IsNumeric accepts them, and written
+               ' with a decimal point. For example, field Price, operator ">=" and text 10,5 under
+               ' a culture with a decimal comma give "Price >= 10.5".
+               strCriteriaAND = fieldName & " " & cboOperator.Text & " " & CDbl(txtValue.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
                _CriteriaArrayListItem.Operator = cboOperator.Text
                _CriteriaArrayListItem.Value = txtValue.Text
@@ -1273,10 +1274,9 @@ Public Class CriteriaControl
             End If
          ElseIf colDataType = "SYSTEM.DATETIME" Then
             If CheckValid(cboField, txtValue) Then
-               ' The typed text is parsed with CDate and then turned back into text by
-               ' concatenation. The date inside the # marks therefore follows the current
-               ' culture's format, not the user's typing.
-               strCriteriaAND = fieldName & " " & cboOperator.Text & " #" & CDate(txtValue.Text) & "#"
+               ' The typed text is parsed with CDate in the current culture. The date inside the
+               ' # marks is written month first, as the database reads it, whatever the culture.
+               strCriteriaAND = fieldName & " " & cboOperator.Text & " #" & CDate(txtValue.Text).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#"
                'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
                _CriteriaArrayListItem.Operator = cboOperator.Text
                ' The list keeps the text as typed, not the reformatted date, so FillCriteriaLine
@@ -1459,8 +1459,9 @@ Public Class CriteriaControl
 
       Try
          ' Items beyond the third are ignored. An item that is not a CriteriaArrayListItem makes
-         ' CType throw, and the catch resets every line.
+         ' CType throw, and the catch resets every line. Lines the list does not fill are cleared.
          If Not _CriteriaArrayList Is Nothing And _CriteriaArrayList.Count > 0 And _DataTableSource IsNot Nothing Then
+            ResetAllCriteria()
             For i = 0 To Me._CriteriaArrayList.Count - 1
                Me._CriteriaArrayListItem = CType(Me._CriteriaArrayList.Item(i), CriteriaArrayListItem)
 

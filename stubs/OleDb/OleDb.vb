@@ -114,8 +114,8 @@ Namespace Global.System.Data.OleDb
             If Not _Adapter Is Nothing Then _Adapter.Dispose()
         End Sub
 
-        ' Jet's SQL as SQLite reads it. Outside quotes and brackets, #date# (written in the current
-        ' culture's format) becomes the date text as stored, 'yyyy-MM-dd' (with the time if it
+        ' Jet's SQL as SQLite reads it. Outside quotes and brackets, #date# (written month first,
+        ' as Jet reads it) becomes the date text as stored, 'yyyy-MM-dd' (with the time if it
         ' has one); each text literal takes the JETNOCASE collation so = and <> ignore case, and so
         ' does each term of the ORDER BY clause at the end, before its ASC or DESC.
         Private Shared Function JetSql(ByVal Sql As String) As String
@@ -125,7 +125,7 @@ Namespace Global.System.Data.OleDb
                         Case "'"c
                             Return m.Value & " COLLATE JETNOCASE"
                         Case "#"c
-                            Dim d As Date = Date.Parse(m.Groups(1).Value, Globalization.CultureInfo.CurrentCulture)
+                            Dim d As Date = Date.Parse(m.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
                             Return "'" & d.ToString(If(d.TimeOfDay.Ticks = 0, "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss"), Globalization.CultureInfo.InvariantCulture) & "'"
                         Case "o"c, "O"c
                             Return Regex.Replace(m.Value, "([^,]+?)(\s+(?:ASC|DESC))?(?=\s*(?:,|$))", "$1 COLLATE JETNOCASE$2", RegexOptions.IgnoreCase)

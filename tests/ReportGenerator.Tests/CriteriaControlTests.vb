@@ -79,9 +79,42 @@ Public Class CriteriaControlTests
         Pick("cboSyndesi2", "ή")
         Line(3, "Date", "<", "2020-01-02")
 
-        Dim d As String = CStr(New DateTime(2020, 1, 2))
-        Assert.Equal("Price >= 10 AND Name LIKE '%O''Brien%' OR Date < #" & d & "# / " & _
+        Assert.Equal("Price >= 10 AND Name LIKE '%O''Brien%' OR Date < #01/02/2020 00:00:00# / " & _
                      "|Price|>=|10;AND|Name|%LIKE%|O'Brien;OR|Date|<|2020-01-02;", BuildAndReload())
+    End Sub
+
+    <Fact>
+    Public Sub UnderADayFirstDecimalCommaCulture_NumbersAndDatesAreWrittenAsTheDatabaseReadsThem()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("el-GR")
+        Try
+            Line(1, "Price", ">=", "10,5")
+            Pick("cboSyndesi1", "Και")
+            Line(2, "Date", "<", "2/1/2020")
+
+            Assert.Equal("Price >= 10.5 AND Date < #01/02/2020 00:00:00# / |Price|>=|10,5;AND|Date|<|2/1/2020;", BuildAndReload())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SettingAShorterList_ClearsTheLinesItDoesNotFill()
+        Line(1, "Price", ">=", "10")
+        Pick("cboSyndesi1", "Και")
+        Line(2, "Name", "=", "A")
+        Pick("cboSyndesi2", "ή")
+        Line(3, "Active", "=", "Ναι")
+        Dim one As New Item
+        one.Syndesi = ""
+        one.FieldName = "Price"
+        one.Operator = "<"
+        one.Value = "5"
+
+        _ctl.CriteriaArrayList = New ArrayList From {one}
+        _ctl.CreateCriteriaStringAndCollection()
+
+        Assert.Equal("Price < 5", _ctl.CriteriaString)
     End Sub
 
     <Fact>
