@@ -463,7 +463,8 @@ Imports System.ComponentModel.Design
 
     ''' <summary>
     ''' Keeps the chain of combos: combo N+1 is enabled only while combo N holds a real field.
-    ''' Picking the placeholder disables every combo after it. Picking a field already chosen in
+    ''' Picking the placeholder disables every combo after it and sets it back to the placeholder,
+    ''' so no field is left in a combo that the duplicate check skips. Picking a field already chosen in
     ''' another enabled combo warns the user and resets this combo to the placeholder. That
     ''' reset raises this event again, which then disables the combos after it.
     ''' </summary>
@@ -488,6 +489,7 @@ Imports System.ComponentModel.Design
                 If cboFields1.SelectedIndex <= 0 Then
                     cboFields2.Enabled = False
                     cboFields3.Enabled = False
+                    cboFields2.SelectedIndex = 0
                 Else
                     If SelectedFieldTwice(sender.name) Then
                         MsgBox("Το πεδίο " & cboFields1.Text & " ήδη έχει επιλεγεί.", _
@@ -502,6 +504,7 @@ Imports System.ComponentModel.Design
             Case "cboFields2"
                 If cboFields2.SelectedIndex <= 0 Then
                     cboFields3.Enabled = False
+                    cboFields3.SelectedIndex = 0
                 Else
                     If SelectedFieldTwice(sender.name) Then
                         MsgBox("Το πεδίο " & cboFields2.Text & " ήδη έχει επιλεγεί.", _

@@ -67,6 +67,18 @@ Public Class SortControlTests
     End Sub
 
     <Fact>
+    Public Sub FieldOfADisabledCombo_PickedInComboOne_IsNotSortedTwice()
+        Pick(1, "Name")
+        Pick(2, "Date")
+        Combo(1).SelectedIndex = 0
+
+        Assert.Equal(0, ModalDialogs.DismissAll(Sub() Pick(1, "Date")))
+        _ctl.CreateSortStringAndCollection()
+        Assert.Equal("Date ASC", _ctl.SortString)
+        Assert.Equal("Date|ASC;", Describe(_ctl.SortFieldsArrayList))
+    End Sub
+
+    <Fact>
     Public Sub SetCaption_RefusesACaptionAnotherColumnHas()
         Dim errors As Integer
         AddHandler _ctl.OnErrorSorting, Sub() errors += 1
