@@ -238,7 +238,8 @@ Public Class CaptionsTypeEditor
                 'The user has pressed the OK button get the values
             End If
             'Return the New value from the dialog box to the property grid
-            Return frmCaptions.CaptionsArrList
+            EditValue = frmCaptions.CaptionsArrList
+            frmCaptions.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
