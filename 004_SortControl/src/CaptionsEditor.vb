@@ -242,6 +242,8 @@ Public Class CaptionsTypeEditor
             frmCaptions.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
+            'On an error the property keeps its value
+            Return value
         End Try
 
     End Function
