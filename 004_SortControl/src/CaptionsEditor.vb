@@ -49,8 +49,8 @@ Public Class frmCaptionsEditor
     End Sub
 
     Private Sub frmCaptionsEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'Check whether the current arraylist holding the captions is 0. If yes close the form
-        If _CaptionsArrList.Count = 0 Then
+        'Check whether the current arraylist holding the captions is missing or 0. If yes close the form
+        If _CaptionsArrList Is Nothing OrElse _CaptionsArrList.Count = 0 Then
             Me.Close()
         Else
             'Generate the datagrid
