@@ -49,8 +49,8 @@ Public Class frmCaptionsEditor
     End Sub
 
     Private Sub frmCaptionsEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        'Check whether the current arraylist holding the captions is 0. If yes close the form
-        If _CaptionsArrList.Count = 0 Then
+        'Check whether the current arraylist holding the captions is missing or 0. If yes close the form
+        If _CaptionsArrList Is Nothing OrElse _CaptionsArrList.Count = 0 Then
             Me.Close()
         Else
             'Generate the datagrid
@@ -238,9 +238,12 @@ Public Class CaptionsTypeEditor
                 'The user has pressed the OK button get the values
             End If
             'Return the New value from the dialog box to the property grid
-            Return frmCaptions.CaptionsArrList
+            EditValue = frmCaptions.CaptionsArrList
+            frmCaptions.Dispose()
         Catch ex As Exception
             MsgBox(ex.ToString)
+            'On an error the property keeps its value
+            Return value
         End Try
 
     End Function
