@@ -1259,8 +1259,8 @@ Public Class CriteriaControl
             colDataType = "SYSTEM.DOUBLE" Then
             If CheckValid(cboField, txtValue) Then
                ' Numbers are written as typed once IsNumeric accepts them. For example, field
-               ' Price, operator ">=" and text 10 give "Price >= 10".
-               strCriteriaAND = fieldName & " " & cboOperator.Text & " " & txtValue.Text
+               ' Price, operator ">=" and text 10 give "[Price] >= 10".
+               strCriteriaAND = "[" & fieldName & "] " & cboOperator.Text & " " & txtValue.Text
                'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
                _CriteriaArrayListItem.Operator = cboOperator.Text
                _CriteriaArrayListItem.Value = txtValue.Text
@@ -1276,7 +1276,7 @@ Public Class CriteriaControl
                ' The typed text is parsed with CDate and then turned back into text by
                ' concatenation. The date inside the # marks therefore follows the current
                ' culture's format, not the user's typing.
-               strCriteriaAND = fieldName & " " & cboOperator.Text & " #" & CDate(txtValue.Text) & "#"
+               strCriteriaAND = "[" & fieldName & "] " & cboOperator.Text & " #" & CDate(txtValue.Text) & "#"
                'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
                _CriteriaArrayListItem.Operator = cboOperator.Text
                ' The list keeps the text as typed, not the reformatted date, so FillCriteriaLine
@@ -1291,14 +1291,14 @@ Public Class CriteriaControl
             colDataType = "SYSTEM.STRING" Then
             ' The string takes the escaped, quoted form. The list item gets the operator code and
             ' the raw text, which is the form FillCriteriaLine reads back.
-            strCriteriaAND = fieldName & " " & GetOperatorAndValue(cboOperator, txtValue)
+            strCriteriaAND = "[" & fieldName & "] " & GetOperatorAndValue(cboOperator, txtValue)
             'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
             _CriteriaArrayListItem.Operator = GetOperator(cboOperator)
             _CriteriaArrayListItem.Value = txtValue.Text
 
          ElseIf colDataType = "SYSTEM.BOOLEAN" Then
             strBooleanValue = GetBooleanValue(cboBoolValue.Text)
-            strCriteriaAND = fieldName & " " & cboOperator.Text & " " & strBooleanValue
+            strCriteriaAND = "[" & fieldName & "] " & cboOperator.Text & " " & strBooleanValue
             'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
             _CriteriaArrayListItem.Operator = cboOperator.Text
             _CriteriaArrayListItem.Value = strBooleanValue

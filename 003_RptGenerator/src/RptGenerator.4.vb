@@ -17,7 +17,7 @@ Partial Public Class RptGenerator
     Private Function MakeDataObjects() As Boolean
         Try
             Dim strTable As String = cboTables.Items(cboTables.SelectedIndex)
-            _objAdapter = New OleDb.OleDbDataAdapter("Select * from " & strTable, _objConn)
+            _objAdapter = New OleDb.OleDbDataAdapter("Select * from [" & strTable & "]", _objConn)
             _objDataset.Clear()
             _objAdapter.FillSchema(_objDataset, SchemaType.Source, strTable)
             _objTable = _objDataset.Tables(strTable)
@@ -492,14 +492,14 @@ Partial Public Class RptGenerator
             Dim strTable As String = cboTables.Items(cboTables.SelectedIndex)
             For ii = 0 To MaxRptTable
                 If FldList.Length = 0 Then
-                    FldList = "Select " & RptTable(ii).Fldname
+                    FldList = "Select [" & RptTable(ii).Fldname & "]"
                 Else
 
-                    FldList = FldList & "," & RptTable(ii).Fldname
+                    FldList = FldList & ",[" & RptTable(ii).Fldname & "]"
                 End If
             Next
 
-            FldList = FldList & " from " & strTable
+            FldList = FldList & " from [" & strTable & "]"
 
             If rptCriteriaString.Length > 0 Then
                 FldList = FldList & " where " & rptCriteriaString

@@ -409,7 +409,7 @@ Imports System.ComponentModel.Design
     ''' <summary>
     ''' Builds the sort clause from column names, not captions, and stops at the first combo
     ''' left on the placeholder. For example, with "LastName" ascending and "BirthDate"
-    ''' descending it gives "LastName ASC,BirthDate DESC". If nothing is chosen, SortString
+    ''' descending it gives "[LastName] ASC,[BirthDate] DESC". If nothing is chosen, SortString
     ''' becomes "". On any exception SortString is emptied and OnErrorSorting is raised with
     ''' ErrorMsg set.
     ''' </summary>
@@ -426,18 +426,18 @@ Imports System.ComponentModel.Design
 
             If (cboFields1.Text <> FirstComboNullValue) Then
                 sTmp = GetFieldName(cboFields1.Text)
-                sSortStringLocal = sTmp & " " & IIf(optAsc1.Checked, "ASC", "DESC")
+                sSortStringLocal = "[" & sTmp & "] " & IIf(optAsc1.Checked, "ASC", "DESC")
                 AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc1.Checked, "ASC", "DESC")))
 
                 If cboFields2.Enabled And Not (cboFields2.Text = FirstComboNullValue) Then
                     sTmp = GetFieldName(cboFields2.Text)
-                    sSortStringLocal = sSortStringLocal & "," & sTmp & " " & _
+                    sSortStringLocal = sSortStringLocal & ",[" & sTmp & "] " & _
                                                     IIf(optAsc2.Checked, "ASC", "DESC")
                     AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc2.Checked, "ASC", "DESC")))
 
                     If cboFields3.Enabled And Not (cboFields3.Text = FirstComboNullValue) Then
                         sTmp = GetFieldName(cboFields3.Text)
-                        sSortStringLocal = sSortStringLocal & "," & sTmp & " " & _
+                        sSortStringLocal = sSortStringLocal & ",[" & sTmp & "] " & _
                                                         IIf(optAsc3.Checked, "ASC", "DESC")
                         AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc3.Checked, "ASC", "DESC")))
                     End If

@@ -80,7 +80,7 @@ Public Class CriteriaControlTests
         Line(3, "Date", "<", "2020-01-02")
 
         Dim d As String = CStr(New DateTime(2020, 1, 2))
-        Assert.Equal("Price >= 10 AND Name LIKE '%O''Brien%' OR Date < #" & d & "# / " & _
+        Assert.Equal("[Price] >= 10 AND [Name] LIKE '%O''Brien%' OR [Date] < #" & d & "# / " & _
                      "|Price|>=|10;AND|Name|%LIKE%|O'Brien;OR|Date|<|2020-01-02;", BuildAndReload())
     End Sub
 
@@ -90,7 +90,7 @@ Public Class CriteriaControlTests
         Pick("cboSyndesi1", "ή")
         Line(2, "Active", "=", "Ναι")
 
-        Assert.Equal("Active = False OR Active = True / |Active|=|False;OR|Active|=|True;", BuildAndReload())
+        Assert.Equal("[Active] = False OR [Active] = True / |Active|=|False;OR|Active|=|True;", BuildAndReload())
     End Sub
 
     <Fact>

@@ -444,6 +444,24 @@ Public Class DatabaseTests
 
         Assert.Equal({"Παπαδόπουλος", "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Αλεξίου", "Παππάς"}, PreviewSurnames())
     End Sub
+
+    ' Access allows spaces in the names of tables and fields.
+    <Fact>
+    Public Sub NamesWithSpaces_SelectAndSortTheRowsOfThePreview()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(_Folder, "spaces")).FullName
+        RptGenerator1.DatabaseFileName = SampleDatabase.Make(folder, _
+            "CREATE TABLE [ΝΕΟΙ ΠΕΛΑΤΕΣ] ([ΚΩΔ ΠΕΛΑΤΗ] INTEGER, [ΟΝΟΜΑ ΠΕΛΑΤΗ] TEXT);" & _
+            "INSERT INTO [ΝΕΟΙ ΠΕΛΑΤΕΣ] VALUES (1, 'Άλφα'), (2, 'Βήτα'), (3, 'Γάμμα');")
+        Find(Of ComboBox)("cboTables").SelectedItem = "ΝΕΟΙ ΠΕΛΑΤΕΣ"
+        Click("btnTransferAllToReport")
+        SetCriterion(1, "", "ΚΩΔ ΠΕΛΑΤΗ", ">=", "2")
+        SetSort(1, "ΟΝΟΜΑ ΠΕΛΑΤΗ", False)
+
+        Assert.Equal(1, ModalDialogs.DismissAll(Sub() Click("btnPrintPreviewReport")))
+        Dim view As DataView = PreviewReport().DataSource
+        Assert.Equal({"Γάμμα", "Βήτα"}, view.Cast(Of DataRowView).Select(Function(r) CStr(r("ΟΝΟΜΑ ΠΕΛΑΤΗ"))).ToArray())
+        Assert.Empty(_Errors)
+    End Sub
 #End Region
 
 End Class

@@ -6,8 +6,9 @@ Imports System.IO
 ''' </summary>
 Public Module SampleDatabase
 
-    ''' <summary>Makes the sample database as ETAIREIA_XYZ.mdb in folder; returns its path.</summary>
-    Public Function Make(ByVal folder As String) As String
+    ''' <summary>Makes the sample database as ETAIREIA_XYZ.mdb in folder, with extraSql run after the
+    ''' script; returns its path.</summary>
+    Public Function Make(ByVal folder As String, Optional ByVal extraSql As String = "") As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until File.Exists(Path.Combine(dir, "stubs", "ETAIREIA_XYZ.sql"))
             dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
@@ -18,7 +19,7 @@ Public Module SampleDatabase
         psi.RedirectStandardInput = True
         Using p As Process = Process.Start(psi)
             Dim stdin As New StreamWriter(p.StandardInput.BaseStream, New System.Text.UTF8Encoding(False))
-            stdin.Write(File.ReadAllText(Path.Combine(dir, "stubs", "ETAIREIA_XYZ.sql")))
+            stdin.Write(File.ReadAllText(Path.Combine(dir, "stubs", "ETAIREIA_XYZ.sql")) & extraSql)
             stdin.Close()
             p.WaitForExit()
         End Using

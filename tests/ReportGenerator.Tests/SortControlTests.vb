@@ -51,7 +51,7 @@ Public Class SortControlTests
 
         _ctl.CreateSortStringAndCollection()
 
-        Assert.Equal("Name ASC,Date DESC", _ctl.SortString)
+        Assert.Equal("[Name] ASC,[Date] DESC", _ctl.SortString)
         Assert.Equal("Name|ASC;Date|DESC;", Describe(_ctl.SortFieldsArrayList))
     End Sub
 
@@ -63,7 +63,7 @@ Public Class SortControlTests
         Assert.Equal(0, Combo(2).SelectedIndex)
         Assert.False(Combo(3).Enabled)
         _ctl.CreateSortStringAndCollection()
-        Assert.Equal("Name ASC", _ctl.SortString)
+        Assert.Equal("[Name] ASC", _ctl.SortString)
     End Sub
 
     <Fact>
