@@ -52,7 +52,8 @@ Partial Public Class RptGenerator
         ' The label is cleared first and filled again only when the whole file loads.
         LblReportFileName.Text = ""
 
-        ' Finally also runs on each Return inside the Try, so the wait cursor is always restored.
+        ' Finally also runs on each Return inside the Try, so the wait cursor is always restored
+        ' and the file closed.
         Try
             Cursor.Current = Cursors.WaitCursor
             br = New IO.StreamReader(strFileRPT)
@@ -60,7 +61,7 @@ Partial Public Class RptGenerator
             If strPropertyLine Is Nothing Then
                 ErrorMsg = "Το αρχείο report είναι κενό"
                 ' Exit Try runs Finally and then falls off the end of the function, which returns
-                ' False. No event is raised, and the reader is not closed here.
+                ' False. No event is raised; Finally closes the reader.
                 Exit Try
             Else
                 ' Parsing stops at the first empty line, so any settings after a blank line are
@@ -416,6 +417,7 @@ Partial Public Class RptGenerator
             Return False
         Finally
             Cursor.Current = Cursors.Default
+            If Not br Is Nothing Then br.Close()
         End Try
     End Function
 

@@ -388,6 +388,18 @@ Public Class DatabaseTests
         Assert.Empty(_Errors)
     End Sub
 
+    ' Job 14, a report file that does not load is closed again, so it can be written over.
+    <Fact>
+    Public Sub Open_OfAnEmptyReportFile_LeavesTheFileFree()
+        Dim rep As String = Path.Combine(_Folder, "κενό.rep")
+        File.WriteAllText(rep, "")
+
+        RptGenerator1.ReportFileName = rep
+        File.WriteAllText(rep, "DatabaseName=ETAIREIA_XYZ.mdb")
+
+        Assert.Equal({"Το αρχείο report είναι κενό"}, _Errors)
+    End Sub
+
     ' Job 14, saving with no database open
     <Fact>
     Public Sub Save_WithNoDatabase_RaisesTheControlsError()
