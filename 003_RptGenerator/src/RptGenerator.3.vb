@@ -97,7 +97,7 @@ Partial Public Class RptGenerator
             ' FindString matches the first entry that starts with Value, ignoring case, so
             ' "Ord" can select "Orders".
             indexstart = cboTables.FindString(Value)
-            If indexstart > 0 Then
+            If indexstart >= 0 Then
                 ' _TableName is not assigned here; the cboTables SelectedIndexChanged handler
                 ' sets it from the new table.
                 cboTables.SelectedIndex = indexstart

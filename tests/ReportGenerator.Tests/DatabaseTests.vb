@@ -204,6 +204,18 @@ Public Class DatabaseTests
         Assert.Equal({"ID", "ΕΠΩΝΥΜΟ", "ΟΝΟΜΑ", "ΠΟΛΗ", "ΠΑΙΔΙΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ", "ΕΝΕΡΓΟΣ"}, Items("LstTableFields"))
     End Sub
 
+    ' Job 4, the first table of the combo by its name
+    <Fact>
+    Public Sub TableName_OfTheFirstTable_SelectsIt()
+        OpenDBFromCode()
+        TableFromCode()
+
+        RptGenerator1.TableName = "ΕΙΔΗ"
+
+        Assert.Equal("ΕΙΔΗ", Find(Of ComboBox)("cboTables").Text)
+        Assert.Equal("ΕΙΔΗ", RptGenerator1.TableName)
+    End Sub
+
     ' Job 5
     <Fact>
     Public Sub PickingTheQuery_ListsItsFields_WithoutHiddenOnes()
