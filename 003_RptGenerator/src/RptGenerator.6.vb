@@ -116,7 +116,7 @@ Partial Public Class RptGenerator
                                     ' table whose name starts with this text is the one
                                     ' considered.
                                     Dim ItemIsFound As Integer = cboTables.FindString(strProperty1)
-                                    If ItemIsFound > 0 Then
+                                    If ItemIsFound >= 0 Then
                                         cboTables.SelectedIndex = ItemIsFound
                                         TableIsFound = True
                                     Else

@@ -400,6 +400,22 @@ Public Class DatabaseTests
         Assert.Empty(_Errors)
     End Sub
 
+    ' Job 14, a report of the first table of the combo
+    <Fact>
+    Public Sub SaveThenOpen_OfTheFirstTable_RestoresTheReport()
+        OpenDBFromCode()
+        Click("btnTransferAllToReport")
+        Dim rep As String = Path.Combine(_Folder, "είδη.rep")
+
+        ClickAndPickFile("btnSaveReport", rep)
+        RptGenerator1.DatabaseFileName = ""
+        ClickAndPickFile("btnOpenReport", rep)
+
+        Assert.Empty(_Errors)
+        Assert.Equal("ΕΙΔΗ", RptGenerator1.TableName)
+        Assert.Equal({"ΠΕΡΙΓΡΑΦΗ", "ΤΙΜΗ", "ΑΠΟΘΕΜΑ", "ΔΙΑΘΕΣΙΜΟ"}, Items("LstRptFields"))
+    End Sub
+
     ' Job 14, a report file that does not load is closed again, so it can be written over.
     <Fact>
     Public Sub Open_OfAnEmptyReportFile_LeavesTheFileFree()
