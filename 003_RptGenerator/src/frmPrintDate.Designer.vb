@@ -108,6 +108,7 @@ Partial Class frmPrintDate
         '
         'btnCancel
         '
+        Me.btnCancel.CausesValidation = False
         Me.btnCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.btnCancel.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(161, Byte))
         Me.btnCancel.Location = New System.Drawing.Point(280, 48)

@@ -79,10 +79,11 @@ Public Class frmPrintDate
         Try
             Dim newDate As DateTime
 
-            ' Text that CDate cannot convert under the current culture, including empty text, is
-            ' rejected and focus stays in the box. Only the text is stored, never the parsed
-            ' value.
-            newDate = CDate(txtDateString.Text)
+            ' Text that CDate cannot convert under the current culture is rejected and focus stays
+            ' in the box. Empty text prints the date of printing, and Ακύρωση, which does not
+            ' validate, takes the focus whatever the box holds. Only the text is stored, never the
+            ' parsed value.
+            If txtDateString.Text.Length > 0 And ActiveControl.CausesValidation Then newDate = CDate(txtDateString.Text)
         Catch
             MsgBox("Δεν δώσατε έγκυρη ημερομηνία", 64, "Ημερομηνία εκτύπωσης")
             e.Cancel = True

@@ -153,6 +153,38 @@ Public Class RptGeneratorTests
         Assert.Equal(portrait, RptGenerator1.CurrentMargins.Portrait)
     End Sub
 
+    ' Job 10: the print date dialog takes an empty date (the day of printing) on OK, and Ακύρωση
+    ' closes it whatever the date box holds. A click takes the focus to the button first.
+    <Fact>
+    Public Sub PrintDateDialog_OKWithAnEmptyDate_CancelWithAnyText()
+        ShowTab(4)
+        Find(Of CheckBox)("chkPrintDate").Checked = True
+        Dim messages As New List(Of String)
+        Dim results As New List(Of DialogResult)
+
+        For Each press As String In {"btnOK", "btnCancel"}
+            ModalDialogs.WhileModal(Sub() Click("btnPrintDateProperties"),
+                                    Sub(f)
+                                        If f.Name <> "frmPrintDate" Then messages.Add(f.Text) : f.Close() : Return
+                                        Dim box As TextBox = Find(Of TextBox)("txtDateString", f)
+                                        Dim btn As Button = Find(Of Button)(press, f)
+                                        ' Run from the dialog's own loop, where a message box it opens is met.
+                                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                                            box.Focus()
+                                                                            box.Text = If(press = "btnOK", "", "abc")
+                                                                            btn.Focus()
+                                                                            If f.ActiveControl Is btn Then btn.PerformClick()
+                                                                            results.Add(f.DialogResult)
+                                                                            ' A dialog the button could not close is closed here.
+                                                                            If f.DialogResult = DialogResult.None Then box.Text = Today.ToShortDateString() : f.DialogResult = DialogResult.Cancel
+                                                                        End Sub))
+                                    End Sub)
+        Next
+
+        Assert.Empty(messages)
+        Assert.Equal({DialogResult.OK, DialogResult.Cancel}, results.ToArray())
+    End Sub
+
     ' Job 17
     <Fact>
     Public Sub CloseButton_ClosesTheHostForm()
