@@ -622,7 +622,7 @@ Partial Public Class RptGenerator
                             ' taken out.
                             .Items.Remove(.Items(i))
                             'If Number Of items in LstTableFields >= 0 Then make Selectedindex = item before
-                            If i <= .SelectedIndex - 1 Then
+                            If i <= .Items.Count - 1 Then
                                 .SelectedIndex = i
                             Else
                                 .SelectedIndex = i - 1
