@@ -114,10 +114,10 @@ Public Class frmAutoAAProperties
     End Sub
     Private Sub txtHeader_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtHeader.TextChanged
         With rtfBoxHeader
-            ' Clearing the box only shows the sample text. HeaderText keeps its last non-empty
-            ' value.
+            ' Clearing the box shows the sample text in the preview and empties HeaderText.
             If txtHeader.Text.Length = 0 Then
                 .Text = "ΑαΒβΓγ"
+                _rptAutoAA.Details.HeaderText = ""
             Else
                 .Text = txtHeader.Text
                 _rptAutoAA.Details.HeaderText = txtHeader.Text
