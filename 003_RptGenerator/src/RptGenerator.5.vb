@@ -31,6 +31,7 @@ Partial Public Class RptGenerator
         Dim LineToWrite As String
         Dim StringCriteria As CriteriaControl.CriteriaControl.CriteriaArrayListItem
         Dim sf As SortControl.SortControl.SortFieldsArrayListItem
+        Dim s As System.IO.StreamWriter = Nothing
 
         ' Checked before the dialog opens, so without a database no file is picked or written.
         If _DatabaseFileName.Length = 0 Then
@@ -57,7 +58,7 @@ Partial Public Class RptGenerator
                     spath = .FileName.Trim()
                     ' This StreamWriter constructor replaces an existing file, so OverwritePrompt
                     ' is the only point where the user can keep an old report.
-                    Dim s As New System.IO.StreamWriter(spath)
+                    s = New System.IO.StreamWriter(spath)
                     With s
                         .WriteLine("DatabaseName" & "=" & _DatabaseFileName)
                         .WriteLine("Table/Query" & "=" & cboTables.Text)
@@ -173,12 +174,14 @@ Partial Public Class RptGenerator
                     MsgBox("Το αρχείο " & GetFileNameNoPath(spath) & " δημιουργήθηκε.", _
                                 MsgBoxStyle.Information, "Αποθήκευση report")
                 Catch
-                    ' On any failure the method returns here. The Finally block still restores the
-                    ' cursor.
+                    ' On any failure the method returns here, after disposing the dialog. The
+                    ' Finally block still restores the cursor and closes the file.
                     ErrorMsg = "Δεν μπορώ να αποθηκεύσω το report"
+                    SaveFileDialog1.Dispose()
                     Return False
                 Finally
                     Cursor.Current = Cursors.Default
+                    If Not s Is Nothing Then s.Close()
                 End Try
             End If
         End With
