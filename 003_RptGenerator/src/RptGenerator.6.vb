@@ -45,7 +45,7 @@ Partial Public Class RptGenerator
         Dim swPrintVLineOnMargin As Boolean
         Dim PageNumber As Integer
 
-        Dim br As IO.StreamReader
+        Dim br As IO.StreamReader = Nothing
 
         DatabaseNameIsFound = False
         TableIsFound = False
