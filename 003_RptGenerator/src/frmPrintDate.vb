@@ -61,14 +61,15 @@ Public Class frmPrintDate
         'Αρχικοποίηση RichTextBox
         If IsEmptyDateLabelAndString() Then
             ' Sample text keeps the preview showing the chosen font when there is nothing to
-            ' print.
+            ' print. No TextChanged has run, so the font, colour and summary are applied here.
             rtfBoxPrintDate.Text = CStr("ΑαΒβΓγ")
+            UpdatePropertiesDescription()
         Else
             rtfBoxPrintDate.Text = GetDateLabelAndString()
         End If
 
-        ' This replaces any summary the TextChanged handlers just built with the caller's
-        ' description.
+        ' The summary built above, by the TextChanged handlers or UpdatePropertiesDescription,
+        ' is shown.
         LblPropertiesDescription.Text = _PropertiesDescription
         btnFontDate.Select()
 
