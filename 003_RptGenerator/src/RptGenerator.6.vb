@@ -163,10 +163,10 @@ Partial Public Class RptGenerator
                                                 End With
                                                 LstRptFields.Items.Add(RptField.Fldname)
                                                 LstRptFields2.Items.Add(RptField.Fldname)
-                                                Dim ItemIsFound As Integer = LstTableFields.FindString(RptField.Fldname)
+                                                Dim ItemIsFound As Integer = LstTableFields.FindStringExact(RptField.Fldname)
                                                 ' The field is taken out of the available list so it
-                                                ' cannot be added twice. FindString removes the
-                                                ' first entry starting with this name.
+                                                ' cannot be added twice. FindStringExact finds the
+                                                ' entry of this very name, not one it begins.
                                                 If ItemIsFound > -1 Then LstTableFields.Items.RemoveAt(ItemIsFound)
 
                                                 Exit For

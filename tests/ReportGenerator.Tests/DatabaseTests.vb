@@ -416,6 +416,23 @@ Public Class DatabaseTests
         Assert.Equal({"ΠΕΡΙΓΡΑΦΗ", "ΤΙΜΗ", "ΑΠΟΘΕΜΑ", "ΔΙΑΘΕΣΙΜΟ"}, Items("LstRptFields"))
     End Sub
 
+    ' Job 14, a report field whose name begins the name of a field listed before it
+    <Fact>
+    Public Sub Open_TakesOnlyTheReportsFieldsOutOfTheTablesFields()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(_Folder, "prices")).FullName
+        RptGenerator1.DatabaseFileName = SampleDatabase.Make(folder, "CREATE TABLE ΑΓΟΡΕΣ (ΤΙΜΗ_ΜΟΝΑΔΑΣ CURRENCY, ΤΙΜΗ CURRENCY);")
+        Find(Of ListBox)("LstTableFields").SelectedItem = "ΤΙΜΗ"
+        Click("btnTransferToReport")
+        Dim rep As String = Path.Combine(folder, "αγορές.rep")
+
+        ClickAndPickFile("btnSaveReport", rep)
+        RptGenerator1.DatabaseFileName = ""
+        ClickAndPickFile("btnOpenReport", rep)
+
+        Assert.Equal({"ΤΙΜΗ"}, Items("LstRptFields"))
+        Assert.Equal({"ΤΙΜΗ_ΜΟΝΑΔΑΣ"}, Items("LstTableFields"))
+    End Sub
+
     ' Job 14, a report file that does not load is closed again, so it can be written over.
     <Fact>
     Public Sub Open_OfAnEmptyReportFile_LeavesTheFileFree()
