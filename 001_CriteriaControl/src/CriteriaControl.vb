@@ -1260,8 +1260,8 @@ Public Class CriteriaControl
             If CheckValid(cboField, txtValue) Then
                ' Numbers are read in the current culture, as IsNumeric accepts them, and written
                ' with a decimal point. For example, field Price, operator ">=" and text 10,5 under
-               ' a culture with a decimal comma give "Price >= 10.5".
-               strCriteriaAND = fieldName & " " & cboOperator.Text & " " & CDbl(txtValue.Text).ToString(Globalization.CultureInfo.InvariantCulture)
+               ' a culture with a decimal comma give "[Price] >= 10.5".
+               strCriteriaAND = "[" & fieldName & "] " & cboOperator.Text & " " & CDbl(txtValue.Text).ToString(Globalization.CultureInfo.InvariantCulture)
                'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
                _CriteriaArrayListItem.Operator = cboOperator.Text
                _CriteriaArrayListItem.Value = txtValue.Text
@@ -1276,7 +1276,7 @@ Public Class CriteriaControl
             If CheckValid(cboField, txtValue) Then
                ' The typed text is parsed with CDate in the current culture. The date inside the
                ' # marks is written month first, as the database reads it, whatever the culture.
-               strCriteriaAND = fieldName & " " & cboOperator.Text & " #" & CDate(txtValue.Text).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#"
+               strCriteriaAND = "[" & fieldName & "] " & cboOperator.Text & " #" & CDate(txtValue.Text).ToString("MM/dd/yyyy HH:mm:ss", Globalization.CultureInfo.InvariantCulture) & "#"
                'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
                _CriteriaArrayListItem.Operator = cboOperator.Text
                ' The list keeps the text as typed, not the reformatted date, so FillCriteriaLine
@@ -1291,14 +1291,14 @@ Public Class CriteriaControl
             colDataType = "SYSTEM.STRING" Then
             ' The string takes the escaped, quoted form. The list item gets the operator code and
             ' the raw text, which is the form FillCriteriaLine reads back.
-            strCriteriaAND = fieldName & " " & GetOperatorAndValue(cboOperator, txtValue)
+            strCriteriaAND = "[" & fieldName & "] " & GetOperatorAndValue(cboOperator, txtValue)
             'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
             _CriteriaArrayListItem.Operator = GetOperator(cboOperator)
             _CriteriaArrayListItem.Value = txtValue.Text
 
          ElseIf colDataType = "SYSTEM.BOOLEAN" Then
             strBooleanValue = GetBooleanValue(cboBoolValue.Text)
-            strCriteriaAND = fieldName & " " & cboOperator.Text & " " & strBooleanValue
+            strCriteriaAND = "[" & fieldName & "] " & cboOperator.Text & " " & strBooleanValue
             'συμπληρώνονται οι τιμές για να γίνει αποθήκευση στο _CriteriaArrayList
             _CriteriaArrayListItem.Operator = cboOperator.Text
             _CriteriaArrayListItem.Value = strBooleanValue

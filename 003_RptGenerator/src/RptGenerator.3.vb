@@ -97,7 +97,7 @@ Partial Public Class RptGenerator
             ' FindString matches the first entry that starts with Value, ignoring case, so
             ' "Ord" can select "Orders".
             indexstart = cboTables.FindString(Value)
-            If indexstart > 0 Then
+            If indexstart >= 0 Then
                 ' _TableName is not assigned here; the cboTables SelectedIndexChanged handler
                 ' sets it from the new table.
                 cboTables.SelectedIndex = indexstart
@@ -622,7 +622,7 @@ Partial Public Class RptGenerator
                             ' taken out.
                             .Items.Remove(.Items(i))
                             'If Number Of items in LstTableFields >= 0 Then make Selectedindex = item before
-                            If i <= .SelectedIndex - 1 Then
+                            If i <= .Items.Count - 1 Then
                                 .SelectedIndex = i
                             Else
                                 .SelectedIndex = i - 1

@@ -45,14 +45,15 @@ Partial Public Class RptGenerator
         Dim swPrintVLineOnMargin As Boolean
         Dim PageNumber As Integer
 
-        Dim br As IO.StreamReader
+        Dim br As IO.StreamReader = Nothing
 
         DatabaseNameIsFound = False
         TableIsFound = False
         ' The label is cleared first and filled again only when the whole file loads.
         LblReportFileName.Text = ""
 
-        ' Finally also runs on each Return inside the Try, so the wait cursor is always restored.
+        ' Finally also runs on each Return inside the Try, so the wait cursor is always restored
+        ' and the file closed.
         Try
             Cursor.Current = Cursors.WaitCursor
             br = New IO.StreamReader(strFileRPT)
@@ -60,7 +61,7 @@ Partial Public Class RptGenerator
             If strPropertyLine Is Nothing Then
                 ErrorMsg = "Το αρχείο report είναι κενό"
                 ' Exit Try runs Finally and then falls off the end of the function, which returns
-                ' False. No event is raised, and the reader is not closed here.
+                ' False. No event is raised; Finally closes the reader.
                 Exit Try
             Else
                 ' Parsing stops at the first empty line, so any settings after a blank line are
@@ -115,7 +116,7 @@ Partial Public Class RptGenerator
                                     ' table whose name starts with this text is the one
                                     ' considered.
                                     Dim ItemIsFound As Integer = cboTables.FindString(strProperty1)
-                                    If ItemIsFound > 0 Then
+                                    If ItemIsFound >= 0 Then
                                         cboTables.SelectedIndex = ItemIsFound
                                         TableIsFound = True
                                     Else
@@ -162,10 +163,10 @@ Partial Public Class RptGenerator
                                                 End With
                                                 LstRptFields.Items.Add(RptField.Fldname)
                                                 LstRptFields2.Items.Add(RptField.Fldname)
-                                                Dim ItemIsFound As Integer = LstTableFields.FindString(RptField.Fldname)
+                                                Dim ItemIsFound As Integer = LstTableFields.FindStringExact(RptField.Fldname)
                                                 ' The field is taken out of the available list so it
-                                                ' cannot be added twice. FindString removes the
-                                                ' first entry starting with this name.
+                                                ' cannot be added twice. FindStringExact finds the
+                                                ' entry of this very name, not one it begins.
                                                 If ItemIsFound > -1 Then LstTableFields.Items.RemoveAt(ItemIsFound)
 
                                                 Exit For
@@ -416,6 +417,7 @@ Partial Public Class RptGenerator
             Return False
         Finally
             Cursor.Current = Cursors.Default
+            If Not br Is Nothing Then br.Close()
         End Try
     End Function
 

@@ -79,7 +79,7 @@ Public Class CriteriaControlTests
         Pick("cboSyndesi2", "ή")
         Line(3, "Date", "<", "2020-01-02")
 
-        Assert.Equal("Price >= 10 AND Name LIKE '%O''Brien%' OR Date < #01/02/2020 00:00:00# / " & _
+        Assert.Equal("[Price] >= 10 AND [Name] LIKE '%O''Brien%' OR [Date] < #01/02/2020 00:00:00# / " & _
                      "|Price|>=|10;AND|Name|%LIKE%|O'Brien;OR|Date|<|2020-01-02;", BuildAndReload())
     End Sub
 
@@ -92,7 +92,7 @@ Public Class CriteriaControlTests
             Pick("cboSyndesi1", "Και")
             Line(2, "Date", "<", "2/1/2020")
 
-            Assert.Equal("Price >= 10.5 AND Date < #01/02/2020 00:00:00# / |Price|>=|10,5;AND|Date|<|2/1/2020;", BuildAndReload())
+            Assert.Equal("[Price] >= 10.5 AND [Date] < #01/02/2020 00:00:00# / |Price|>=|10,5;AND|Date|<|2/1/2020;", BuildAndReload())
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
         End Try
@@ -114,7 +114,7 @@ Public Class CriteriaControlTests
         _ctl.CriteriaArrayList = New ArrayList From {one}
         _ctl.CreateCriteriaStringAndCollection()
 
-        Assert.Equal("Price < 5", _ctl.CriteriaString)
+        Assert.Equal("[Price] < 5", _ctl.CriteriaString)
     End Sub
 
     <Fact>
@@ -123,7 +123,7 @@ Public Class CriteriaControlTests
         Pick("cboSyndesi1", "ή")
         Line(2, "Active", "=", "Ναι")
 
-        Assert.Equal("Active = False OR Active = True / |Active|=|False;OR|Active|=|True;", BuildAndReload())
+        Assert.Equal("[Active] = False OR [Active] = True / |Active|=|False;OR|Active|=|True;", BuildAndReload())
     End Sub
 
     <Fact>

@@ -204,6 +204,18 @@ Public Class DatabaseTests
         Assert.Equal({"ID", "ΕΠΩΝΥΜΟ", "ΟΝΟΜΑ", "ΠΟΛΗ", "ΠΑΙΔΙΑ", "ΥΠΟΛΟΙΠΟ", "ΗΜΕΡΟΜΗΝΙΑ", "ΕΝΕΡΓΟΣ"}, Items("LstTableFields"))
     End Sub
 
+    ' Job 4, the first table of the combo by its name
+    <Fact>
+    Public Sub TableName_OfTheFirstTable_SelectsIt()
+        OpenDBFromCode()
+        TableFromCode()
+
+        RptGenerator1.TableName = "ΕΙΔΗ"
+
+        Assert.Equal("ΕΙΔΗ", Find(Of ComboBox)("cboTables").Text)
+        Assert.Equal("ΕΙΔΗ", RptGenerator1.TableName)
+    End Sub
+
     ' Job 5
     <Fact>
     Public Sub PickingTheQuery_ListsItsFields_WithoutHiddenOnes()
@@ -388,6 +400,51 @@ Public Class DatabaseTests
         Assert.Empty(_Errors)
     End Sub
 
+    ' Job 14, a report of the first table of the combo
+    <Fact>
+    Public Sub SaveThenOpen_OfTheFirstTable_RestoresTheReport()
+        OpenDBFromCode()
+        Click("btnTransferAllToReport")
+        Dim rep As String = Path.Combine(_Folder, "είδη.rep")
+
+        ClickAndPickFile("btnSaveReport", rep)
+        RptGenerator1.DatabaseFileName = ""
+        ClickAndPickFile("btnOpenReport", rep)
+
+        Assert.Empty(_Errors)
+        Assert.Equal("ΕΙΔΗ", RptGenerator1.TableName)
+        Assert.Equal({"ΠΕΡΙΓΡΑΦΗ", "ΤΙΜΗ", "ΑΠΟΘΕΜΑ", "ΔΙΑΘΕΣΙΜΟ"}, Items("LstRptFields"))
+    End Sub
+
+    ' Job 14, a report field whose name begins the name of a field listed before it
+    <Fact>
+    Public Sub Open_TakesOnlyTheReportsFieldsOutOfTheTablesFields()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(_Folder, "prices")).FullName
+        RptGenerator1.DatabaseFileName = SampleDatabase.Make(folder, "CREATE TABLE ΑΓΟΡΕΣ (ΤΙΜΗ_ΜΟΝΑΔΑΣ CURRENCY, ΤΙΜΗ CURRENCY);")
+        Find(Of ListBox)("LstTableFields").SelectedItem = "ΤΙΜΗ"
+        Click("btnTransferToReport")
+        Dim rep As String = Path.Combine(folder, "αγορές.rep")
+
+        ClickAndPickFile("btnSaveReport", rep)
+        RptGenerator1.DatabaseFileName = ""
+        ClickAndPickFile("btnOpenReport", rep)
+
+        Assert.Equal({"ΤΙΜΗ"}, Items("LstRptFields"))
+        Assert.Equal({"ΤΙΜΗ_ΜΟΝΑΔΑΣ"}, Items("LstTableFields"))
+    End Sub
+
+    ' Job 14, a report file that does not load is closed again, so it can be written over.
+    <Fact>
+    Public Sub Open_OfAnEmptyReportFile_LeavesTheFileFree()
+        Dim rep As String = Path.Combine(_Folder, "κενό.rep")
+        File.WriteAllText(rep, "")
+
+        RptGenerator1.ReportFileName = rep
+        File.WriteAllText(rep, "DatabaseName=ETAIREIA_XYZ.mdb")
+
+        Assert.Equal({"Το αρχείο report είναι κενό"}, _Errors)
+    End Sub
+
     ' Job 14, saving with no database open
     <Fact>
     Public Sub Save_WithNoDatabase_RaisesTheControlsError()
@@ -443,6 +500,24 @@ Public Class DatabaseTests
         SetCriterion(2, "ή", "ΠΟΛΗ", "να ισούται με", "ΒΌΛΟΣ")
 
         Assert.Equal({"Παπαδόπουλος", "ΠΑΠΑΝΙΚΟΛΑΟΥ", "Αλεξίου", "Παππάς"}, PreviewSurnames())
+    End Sub
+
+    ' Access allows spaces in the names of tables and fields.
+    <Fact>
+    Public Sub NamesWithSpaces_SelectAndSortTheRowsOfThePreview()
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(_Folder, "spaces")).FullName
+        RptGenerator1.DatabaseFileName = SampleDatabase.Make(folder, _
+            "CREATE TABLE [ΝΕΟΙ ΠΕΛΑΤΕΣ] ([ΚΩΔ ΠΕΛΑΤΗ] INTEGER, [ΟΝΟΜΑ ΠΕΛΑΤΗ] TEXT);" & _
+            "INSERT INTO [ΝΕΟΙ ΠΕΛΑΤΕΣ] VALUES (1, 'Άλφα'), (2, 'Βήτα'), (3, 'Γάμμα');")
+        Find(Of ComboBox)("cboTables").SelectedItem = "ΝΕΟΙ ΠΕΛΑΤΕΣ"
+        Click("btnTransferAllToReport")
+        SetCriterion(1, "", "ΚΩΔ ΠΕΛΑΤΗ", ">=", "2")
+        SetSort(1, "ΟΝΟΜΑ ΠΕΛΑΤΗ", False)
+
+        Assert.Equal(1, ModalDialogs.DismissAll(Sub() Click("btnPrintPreviewReport")))
+        Dim view As DataView = PreviewReport().DataSource
+        Assert.Equal({"Γάμμα", "Βήτα"}, view.Cast(Of DataRowView).Select(Function(r) CStr(r("ΟΝΟΜΑ ΠΕΛΑΤΗ"))).ToArray())
+        Assert.Empty(_Errors)
     End Sub
 #End Region
 
