@@ -102,7 +102,7 @@ Public Class CriteriaControlTests
     Public Sub SettingAShorterList_ClearsTheLinesItDoesNotFill()
         Line(1, "Price", ">=", "10")
         Pick("cboSyndesi1", "Και")
-        Line(2, "Name", "=", "A")
+        Line(2, "Name", "να ισούται με", "A")
         Pick("cboSyndesi2", "ή")
         Line(3, "Active", "=", "Ναι")
         Dim one As New Item
