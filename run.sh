@@ -30,8 +30,8 @@ case "$1" in
         ;;
     start)
         setup
-        dotnet build 002_ReportGenerator/src/ReportGenerator.vbproj
-        cd 002_ReportGenerator/src/bin/Debug/net48
+        dotnet build ReportGenerator/ReportGenerator.vbproj
+        cd ReportGenerator/bin/Debug/net48
         if [ -z "$DISPLAY" ]; then
             exec xvfb-run -a -s "-screen 0 1024x768x24" env MONO_IOMAP=all mono ReportGenerator.exe
         fi

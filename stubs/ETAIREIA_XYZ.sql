@@ -1,5 +1,5 @@
 -- The sample database ETAIREIA_XYZ.mdb ("company XYZ") that Form1's "ΒΔ από κώδικα" opens,
--- as an SQLite script for the Jet stand-in (stubs/OleDb). The build of 002_ReportGenerator
+-- as an SQLite script for the Jet stand-in (stubs/OleDb). The build of ReportGenerator
 -- runs it through sqlite3 into the program's output folder, off Windows.
 -- Column types are declared as Jet's, so they come back as .NET types: INTEGER -> Int64,
 -- TEXT -> String, CURRENCY -> Decimal, DATETIME -> DateTime (stored as 'yyyy-MM-dd'),
