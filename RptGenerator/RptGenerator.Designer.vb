@@ -3,7 +3,7 @@ Partial Class RptGenerator
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    ' The control fields are declared in RptGenerator.vb, RptGenerator.2.vb and RptGenerator.3.vb.
+    ' The control fields are declared in RptGenerator.vb, RptGenerator.Controls.vb and RptGenerator.Properties.vb.
     ' Each control's Name is its field name: several handlers dispatch on sender.Name.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
