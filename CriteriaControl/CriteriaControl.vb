@@ -1520,7 +1520,6 @@ Public Class CriteriaControl
 
       Dim tmpSyndesi As String, tmpFieldName As String, tmpCaption As String, tmpOperator As String, colDataType As String
       Dim tmpBoolean As Boolean
-      Const tmpTRUE As Boolean = True
 
         Try
             '1.αν nbrLine > 1 τότε να τα ελέγξεις
@@ -1636,7 +1635,7 @@ Public Class CriteriaControl
                 ' The boolean combo holds "Ναι" at index 0 and "Όχι" at index 1, so True selects 0
                 ' and False selects 1. For example, a stored Value of "False" gives CBool False
                 ' and index 1.
-                cboBoolValue.SelectedIndex = CInt(IIf(tmpBoolean = tmpTRUE, CInt(0), CInt(1)))
+                cboBoolValue.SelectedIndex = CInt(IIf(tmpBoolean, 0, 1))
             End If
 
             Return True
