@@ -918,8 +918,6 @@ Public Class CriteriaControl
    ''' </summary>
    Private Sub DefineVisible(ByRef txtBox As TextBox, ByRef cboBoolValue As ComboBox, ByVal IstxtBoxVisible As Boolean)
 
-      Dim cboHelp As ComboBox
-
       'αν δεν φαίνμεται το txtBox αλλιώς
       If IstxtBoxVisible Then
          'δείχνει το txtbox και σβήνει το Combo
@@ -938,8 +936,7 @@ Public Class CriteriaControl
          End Select
       Else
          txtBox.Visible = False
-         cboHelp = cboBoolValue
-         With cboHelp
+         With cboBoolValue
             .Visible = True  'Δείξτο
             .Enabled = True  'ενεργοποίησέ το
             .TabIndex = txtBox.TabIndex
@@ -949,7 +946,6 @@ Public Class CriteriaControl
             .ForeColor = txtBox.ForeColor
             .Font = txtBox.Font
             .SelectedIndex = 0
-            cboHelp = Nothing
          End With
       End If
    End Sub
