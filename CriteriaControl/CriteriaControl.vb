@@ -626,10 +626,10 @@ Public Class CriteriaControl
             If i < 0 Then 'δεν το βρήκαμε στο array
                ' GetLength(0) is the entry count, so ReDim Preserve to that upper bound grows the
                ' array by one. With 2 entries it becomes 3, and the new entry is at index 2.
-               Dim OldUBound As Integer = _VisibleFields.GetLength(0)
-               ReDim Preserve _VisibleFields(OldUBound)
-               _VisibleFields(OldUBound).FldName = fldName
-               _VisibleFields(OldUBound).IsVisible = IsVisible
+               Dim EntryCount As Integer = _VisibleFields.GetLength(0)
+               ReDim Preserve _VisibleFields(EntryCount)
+               _VisibleFields(EntryCount).FldName = fldName
+               _VisibleFields(EntryCount).IsVisible = IsVisible
             Else
                _VisibleFields(i).IsVisible = IsVisible
             End If
@@ -667,10 +667,10 @@ Public Class CriteriaControl
          If _VisibleFields Is Nothing Then 'δεν έχει γίνει κάποιο versible ή invisible
             Return -1
          End If
-         Dim OldUBound As Integer = _VisibleFields.GetLength(0)
+         Dim EntryCount As Integer = _VisibleFields.GetLength(0)
          Dim i As Integer
 
-         For i = 0 To OldUBound - 1
+         For i = 0 To EntryCount - 1
             ' Field names are compared case-sensitively here, unlike the caption and column
             ' lookups elsewhere.
             If _VisibleFields(i).FldName = fldName Then
