@@ -534,8 +534,8 @@ Imports System.ComponentModel.Design
     ''' combos the same item list, so the same index means the same field. Only enabled combos
     ''' take part, and an unknown combo name returns False.
     ''' </summary>
-    Private Function SelectedFieldTwice(ByVal cboText As String) As Boolean
-        Select Case cboText
+    Private Function SelectedFieldTwice(ByVal cboName As String) As Boolean
+        Select Case cboName
             Case "cboFields1"
                 Return (cboFields2.Enabled And cboFields1.SelectedIndex = cboFields2.SelectedIndex) Or _
                           (cboFields3.Enabled And cboFields1.SelectedIndex = cboFields3.SelectedIndex)
