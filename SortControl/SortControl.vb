@@ -414,7 +414,7 @@ Imports System.ComponentModel.Design
     ''' ErrorMsg set.
     ''' </summary>
     Public Sub CreateSortStringAndCollection()
-        Dim sTmp As String
+        Dim sFieldName As String
         Dim sSortStringLocal As Object = ""
 
         Try
@@ -425,21 +425,21 @@ Imports System.ComponentModel.Design
             End If
 
             If (cboFields1.Text <> FirstComboNullValue) Then
-                sTmp = GetFieldName(cboFields1.Text)
-                sSortStringLocal = "[" & sTmp & "] " & IIf(optAsc1.Checked, "ASC", "DESC")
-                AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc1.Checked, "ASC", "DESC")))
+                sFieldName = GetFieldName(cboFields1.Text)
+                sSortStringLocal = "[" & sFieldName & "] " & IIf(optAsc1.Checked, "ASC", "DESC")
+                AddInSortFieldsArrayList(sFieldName, CStr(IIf(optAsc1.Checked, "ASC", "DESC")))
 
                 If cboFields2.Enabled And Not (cboFields2.Text = FirstComboNullValue) Then
-                    sTmp = GetFieldName(cboFields2.Text)
-                    sSortStringLocal = sSortStringLocal & ",[" & sTmp & "] " & _
+                    sFieldName = GetFieldName(cboFields2.Text)
+                    sSortStringLocal = sSortStringLocal & ",[" & sFieldName & "] " & _
                                                     IIf(optAsc2.Checked, "ASC", "DESC")
-                    AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc2.Checked, "ASC", "DESC")))
+                    AddInSortFieldsArrayList(sFieldName, CStr(IIf(optAsc2.Checked, "ASC", "DESC")))
 
                     If cboFields3.Enabled And Not (cboFields3.Text = FirstComboNullValue) Then
-                        sTmp = GetFieldName(cboFields3.Text)
-                        sSortStringLocal = sSortStringLocal & ",[" & sTmp & "] " & _
+                        sFieldName = GetFieldName(cboFields3.Text)
+                        sSortStringLocal = sSortStringLocal & ",[" & sFieldName & "] " & _
                                                         IIf(optAsc3.Checked, "ASC", "DESC")
-                        AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc3.Checked, "ASC", "DESC")))
+                        AddInSortFieldsArrayList(sFieldName, CStr(IIf(optAsc3.Checked, "ASC", "DESC")))
                     End If
                 End If
             End If
