@@ -473,8 +473,6 @@ Imports System.ComponentModel.Design
                 cboFields2.SelectedIndexChanged, _
                 cboFields3.SelectedIndexChanged
 
-        Dim senderName As Object
-
         ' Each fill sets SelectedIndex to 0, which raises this event. Until the first
         ' FillCombos has finished, the handler must not run the cascade logic.
         If _firstFill Then
@@ -483,8 +481,7 @@ Imports System.ComponentModel.Design
 
         ' The combo is picked by its Name through late binding, so renaming a combo in the
         ' designer makes this Select Case skip it without any error.
-        senderName = sender.name
-        Select Case senderName
+        Select Case sender.name
             Case "cboFields1"
                 If cboFields1.SelectedIndex <= 0 Then
                     cboFields2.Enabled = False
