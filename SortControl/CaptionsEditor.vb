@@ -54,10 +54,8 @@ Public Class frmCaptionsEditor
             Me.Close()
         Else
             'Generate the datagrid
-            Dim bOk As Boolean
-            bOk = Me.CreateGrid()
             'If we cannot generate the datagrid close the form
-            If Not bOk Then
+            If Not Me.CreateGrid() Then
                 'Cannot create grid
                 Me.Close()
             End If
