@@ -414,7 +414,7 @@ Imports System.ComponentModel.Design
     ''' ErrorMsg set.
     ''' </summary>
     Public Sub CreateSortStringAndCollection()
-        Dim sTmp As String
+        Dim sFieldName As String
         Dim sSortStringLocal As Object = ""
 
         Try
@@ -425,21 +425,21 @@ Imports System.ComponentModel.Design
             End If
 
             If (cboFields1.Text <> FirstComboNullValue) Then
-                sTmp = GetFieldName(cboFields1.Text)
-                sSortStringLocal = "[" & sTmp & "] " & IIf(optAsc1.Checked, "ASC", "DESC")
-                AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc1.Checked, "ASC", "DESC")))
+                sFieldName = GetFieldName(cboFields1.Text)
+                sSortStringLocal = "[" & sFieldName & "] " & IIf(optAsc1.Checked, "ASC", "DESC")
+                AddInSortFieldsArrayList(sFieldName, CStr(IIf(optAsc1.Checked, "ASC", "DESC")))
 
                 If cboFields2.Enabled And Not (cboFields2.Text = FirstComboNullValue) Then
-                    sTmp = GetFieldName(cboFields2.Text)
-                    sSortStringLocal = sSortStringLocal & ",[" & sTmp & "] " & _
+                    sFieldName = GetFieldName(cboFields2.Text)
+                    sSortStringLocal = sSortStringLocal & ",[" & sFieldName & "] " & _
                                                     IIf(optAsc2.Checked, "ASC", "DESC")
-                    AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc2.Checked, "ASC", "DESC")))
+                    AddInSortFieldsArrayList(sFieldName, CStr(IIf(optAsc2.Checked, "ASC", "DESC")))
 
                     If cboFields3.Enabled And Not (cboFields3.Text = FirstComboNullValue) Then
-                        sTmp = GetFieldName(cboFields3.Text)
-                        sSortStringLocal = sSortStringLocal & ",[" & sTmp & "] " & _
+                        sFieldName = GetFieldName(cboFields3.Text)
+                        sSortStringLocal = sSortStringLocal & ",[" & sFieldName & "] " & _
                                                         IIf(optAsc3.Checked, "ASC", "DESC")
-                        AddInSortFieldsArrayList(sTmp, CStr(IIf(optAsc3.Checked, "ASC", "DESC")))
+                        AddInSortFieldsArrayList(sFieldName, CStr(IIf(optAsc3.Checked, "ASC", "DESC")))
                     End If
                 End If
             End If
@@ -473,8 +473,6 @@ Imports System.ComponentModel.Design
                 cboFields2.SelectedIndexChanged, _
                 cboFields3.SelectedIndexChanged
 
-        Dim senderName As Object
-
         ' Each fill sets SelectedIndex to 0, which raises this event. Until the first
         ' FillCombos has finished, the handler must not run the cascade logic.
         If _firstFill Then
@@ -483,8 +481,7 @@ Imports System.ComponentModel.Design
 
         ' The combo is picked by its Name through late binding, so renaming a combo in the
         ' designer makes this Select Case skip it without any error.
-        senderName = sender.name
-        Select Case senderName
+        Select Case sender.name
             Case "cboFields1"
                 If cboFields1.SelectedIndex <= 0 Then
                     cboFields2.Enabled = False
@@ -534,8 +531,8 @@ Imports System.ComponentModel.Design
     ''' combos the same item list, so the same index means the same field. Only enabled combos
     ''' take part, and an unknown combo name returns False.
     ''' </summary>
-    Private Function SelectedFieldTwice(ByVal cboText As String) As Boolean
-        Select Case cboText
+    Private Function SelectedFieldTwice(ByVal cboName As String) As Boolean
+        Select Case cboName
             Case "cboFields1"
                 Return (cboFields2.Enabled And cboFields1.SelectedIndex = cboFields2.SelectedIndex) Or _
                           (cboFields3.Enabled And cboFields1.SelectedIndex = cboFields3.SelectedIndex)
