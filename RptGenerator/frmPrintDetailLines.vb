@@ -2,7 +2,7 @@ Option Strict On
 Option Explicit On 
 
 Imports System.Drawing.Printing
-Imports clsPrinting.PrintingClass
+Imports clsPrinting.clsPrinting
 
 
 ''' <summary>
