@@ -62,7 +62,7 @@ Public Class frmPrintDate
         If IsEmptyDateLabelAndString() Then
             ' Sample text keeps the preview showing the chosen font when there is nothing to
             ' print. No TextChanged has run, so the font, colour and summary are applied here.
-            rtfBoxPrintDate.Text = CStr("ΑαΒβΓγ")
+            rtfBoxPrintDate.Text = "ΑαΒβΓγ"
             UpdatePropertiesDescription()
         Else
             rtfBoxPrintDate.Text = GetDateLabelAndString()
@@ -171,7 +171,7 @@ Public Class frmPrintDate
 
             If IsEmptyDateLabelAndString() Then
 
-                rtfBoxPrintDate.Text = CStr("ΑαΒβΓγ")
+                rtfBoxPrintDate.Text = "ΑαΒβΓγ"
 
             Else
 
