@@ -86,7 +86,7 @@ Public Class frmPrintDate
             ' parsed value.
             If txtDateString.Text.Length > 0 And ActiveControl.CausesValidation Then newDate = CDate(txtDateString.Text)
         Catch
-            MsgBox("Δεν δώσατε έγκυρη ημερομηνία", 64, "Ημερομηνία εκτύπωσης")
+            MsgBox("Δεν δώσατε έγκυρη ημερομηνία", MsgBoxStyle.Information, "Ημερομηνία εκτύπωσης")
             e.Cancel = True
             'Επαναφορά του focus
             txtDateString.Select()
