@@ -53,7 +53,6 @@ Public Class frmPaging
 
 #Region "EVENTS METHODS"
     Private Sub frmPaging_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim PageLabelAndNumber As String
         '//
         '//     set controls values
         '//
@@ -61,8 +60,7 @@ Public Class frmPaging
         Me.chkDisplayTotalPages.Checked = _rptPrintPageNumber.DisplayTotalPages
         ' Only UpdatePropertiesDescription applies the preview font and colour, and here it runs
         ' only if PageLabel is not empty, through TextChanged.
-        PageLabelAndNumber = GetPageLabelAndNumber()
-        Me.rtfBoxPageNumber.Text = PageLabelAndNumber
+        Me.rtfBoxPageNumber.Text = GetPageLabelAndNumber()
         ' TextChanged above may already have replaced _PropertiesDescription with a freshly built
         ' summary.
         Me.LblPropertiesDescription.Text = Me._PropertiesDescription
@@ -112,10 +110,8 @@ Public Class frmPaging
     End Sub
 
     Private Sub chkDisplayTotalPages_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDisplayTotalPages.CheckedChanged
-        Dim PageLabelAndNumber As String
         _rptPrintPageNumber.DisplayTotalPages = chkDisplayTotalPages.Checked
-        PageLabelAndNumber = GetPageLabelAndNumber()
-        Me.rtfBoxPageNumber.Text = PageLabelAndNumber
+        Me.rtfBoxPageNumber.Text = GetPageLabelAndNumber()
     End Sub
 #End Region
 
