@@ -132,11 +132,9 @@ Public Class frmAutoAAProperties
             SetAutoNumberingInRTFBox()
         End If
         Try
-            Dim IntValue As Integer
             ' CInt rounds to even, so "2.5" gives 2 and "2.6" gives 3. Text that is not a number,
             ' or is too large for Integer, throws and is caught.
-            IntValue = CInt(txtStartFrom.Text)
-            _rptAutoAA.StartFrom = IntValue
+            _rptAutoAA.StartFrom = CInt(txtStartFrom.Text)
             SetAutoNumberingInRTFBox()
             UpdatePropertiesDescription(Me.LblContentPropertiesDescription)
         Catch
