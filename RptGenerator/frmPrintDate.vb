@@ -62,7 +62,7 @@ Public Class frmPrintDate
         If IsEmptyDateLabelAndString() Then
             ' Sample text keeps the preview showing the chosen font when there is nothing to
             ' print. No TextChanged has run, so the font, colour and summary are applied here.
-            rtfBoxPrintDate.Text = CStr("ΑαΒβΓγ")
+            rtfBoxPrintDate.Text = "ΑαΒβΓγ"
             UpdatePropertiesDescription()
         Else
             rtfBoxPrintDate.Text = GetDateLabelAndString()
@@ -86,7 +86,7 @@ Public Class frmPrintDate
             ' parsed value.
             If txtDateString.Text.Length > 0 And ActiveControl.CausesValidation Then newDate = CDate(txtDateString.Text)
         Catch
-            MsgBox("Δεν δώσατε έγκυρη ημερομηνία", 64, "Ημερομηνία εκτύπωσης")
+            MsgBox("Δεν δώσατε έγκυρη ημερομηνία", MsgBoxStyle.Information, "Ημερομηνία εκτύπωσης")
             e.Cancel = True
             'Επαναφορά του focus
             txtDateString.Select()
@@ -171,7 +171,7 @@ Public Class frmPrintDate
 
             If IsEmptyDateLabelAndString() Then
 
-                rtfBoxPrintDate.Text = CStr("ΑαΒβΓγ")
+                rtfBoxPrintDate.Text = "ΑαΒβΓγ"
 
             Else
 
