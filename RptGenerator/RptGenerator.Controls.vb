@@ -1,9 +1,7 @@
 Option Explicit On
 Imports System.Data.SqlClient
 Imports SortControl.SortControl
-Imports SortControl.TypOnErrorSorting
 Imports CriteriaControl.CriteriaControl
-Imports CriteriaControl.AutoFieldProperty
 Imports System.Drawing.Printing
 
 Partial Public Class RptGenerator
