@@ -5,7 +5,6 @@ Imports CriteriaControl.CriteriaControl
 Imports System.Drawing.Printing
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 
 #Region " Windows Form Designer generated code "

@@ -2,7 +2,6 @@ Imports System.Data.OleDb
 Imports System.Drawing.Printing
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 #Region " Event handles "
 

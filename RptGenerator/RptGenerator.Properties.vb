@@ -5,7 +5,6 @@ Imports CriteriaControl
 Imports System.Data
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
     Private WithEvents CriteriaReport As CriteriaControl.CriteriaControl
     Dim _IsFirstTimeLoaded As Boolean = True    ' indicates first time form load

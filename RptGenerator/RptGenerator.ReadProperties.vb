@@ -7,7 +7,6 @@ Imports clsPrinting
 Imports clsPrinting.clsPrinting
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 #Region "Various"
     ''' <summary>

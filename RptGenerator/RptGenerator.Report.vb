@@ -1,8 +1,7 @@
 Imports System.Data
 Imports System.Drawing.Printing
 
-Partial Public Class [RptGenerator]
-    Inherits System.Windows.Forms.UserControl
+Partial Public Class RptGenerator
 
 #Region "Structures"
 

@@ -1,5 +1,4 @@
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 #Region " Private & Public Members "
 

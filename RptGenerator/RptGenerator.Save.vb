@@ -5,7 +5,6 @@ Imports clsPrinting
 #End Region
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 #Region " Constants "
 
