@@ -1,13 +1,5 @@
 Partial Public Class RptGenerator
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
-#Region "Declarations"
-
-#End Region
-
 #Region "Functions/Subroutines"
 
     ''' <summary>
@@ -444,10 +436,6 @@ Partial Public Class RptGenerator
             Return ""
         End Try
     End Function
-
-#Region "Report's Properties"
-
-#End Region
 
 #End Region
 

@@ -6,14 +6,6 @@ Imports clsPrinting
 
 Partial Public Class RptGenerator
 
-#Region " Constants "
-
-#End Region
-
-#Region " Module Level Variables "
-
-#End Region
-
 #Region " Private Methods "
 
     ''' <summary>
