@@ -125,7 +125,7 @@ Public Class frmPaging
     '//
     Private Sub UpdatePropertiesDescription()
         Me.LblPropertiesDescription.Text = ""
-        Me.LblPropertiesDescription.Text = Module1.GetDescriptionPrintPageNumberProperties(_rptPrintPageNumber)
+        Me.LblPropertiesDescription.Text = RptHelpers.GetDescriptionPrintPageNumberProperties(_rptPrintPageNumber)
         ' This keeps the PropertiesDescription getter in step with the label after each edit.
         Me._PropertiesDescription = Me.LblPropertiesDescription.Text
         With Me.rtfBoxPageNumber

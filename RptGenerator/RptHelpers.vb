@@ -1,4 +1,4 @@
-Module Module1
+Module RptHelpers
     ''' <summary>
     ''' Separator placed between the parts of every property description built below. Font style
     ''' words inside one part are joined with a literal ", " instead, so both levels of the text use
