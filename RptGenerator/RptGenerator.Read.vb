@@ -34,7 +34,7 @@ Partial Public Class RptGenerator
         Dim PrintPageNumberProperty As clsPrinting.clsPrinting.PrintPageNumberStruct
         Dim valVLineOnMargin As clsPrinting.ColumnPrintItem.VerticalLineStruct
         Dim swPrintVLineOnMargin As Boolean
-        Dim PageNumber As Integer
+        Dim EqualsPos As Integer
 
         Dim br As IO.StreamReader = Nothing
 
@@ -59,15 +59,15 @@ Partial Public Class RptGenerator
                 ' never read. The end of the file also ends the loop, through the Nothing check
                 ' below.
                 Do While strPropertyLine.Length > 0
-                    ' InStr is 1-based, so this holds the position of the first "=" and not a page
-                    ' number. For "Title=Abc" it is 6, and the key is Substring(0, 5) = "Title".
+                    ' InStr is 1-based, so this holds the position of the first "=". For
+                    ' "Title=Abc" it is 6, and the key is Substring(0, 5) = "Title".
                     ' Lines with no "=" or starting with "=" give 0 or 1 and are skipped.
-                    PageNumber = InStr(1, strPropertyLine, "=")
-                    If PageNumber > 1 Then
-                        strProperty = strPropertyLine.Substring(0, PageNumber - 1)
+                    EqualsPos = InStr(1, strPropertyLine, "=")
+                    If EqualsPos > 1 Then
+                        strProperty = strPropertyLine.Substring(0, EqualsPos - 1)
                         Select Case strProperty
                             Case "DatabaseName"
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 If Not strProperty1.Length = 0 And Dir(strProperty1) <> "" Then
                                     ' The flag is cleared first so that only the DatabaseFileName
                                     ' assignment below can set it. If it is still False
@@ -101,7 +101,7 @@ Partial Public Class RptGenerator
                                     Return False
                                 End If
 
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 If strProperty1.Length > 0 Then
                                     ' FindString does a case-insensitive prefix match. The first
                                     ' table whose name starts with this text is the one
@@ -124,7 +124,7 @@ Partial Public Class RptGenerator
 
                             Case "RptField"
                                 If DatabaseNameIsFound And TableIsFound Then
-                                    If GetRptFieldProperties(strPropertyLine, PageNumber, RptField) Then
+                                    If GetRptFieldProperties(strPropertyLine, EqualsPos, RptField) Then
                                         mydatacolumn = New DataColumn()
                                         ' RptField, Criteria and Sort entries naming a column that
                                         ' _objTable does not have are dropped without any message.
@@ -176,7 +176,7 @@ Partial Public Class RptGenerator
 
                             Case "Criteria"
                                 If DatabaseNameIsFound And TableIsFound Then
-                                    GetRptCriteria(strPropertyLine, PageNumber, Syndesi, strField, strCriteriaOpr, strCriteriaValue)
+                                    GetRptCriteria(strPropertyLine, EqualsPos, Syndesi, strField, strCriteriaOpr, strCriteriaValue)
                                     ' A criteria line whose connector is the literal "Κανένα" adds
                                     ' nothing. The same literal as the sort field does the same
                                     ' for Sort.
@@ -207,7 +207,7 @@ Partial Public Class RptGenerator
 
                             Case "Sort"
                                 If DatabaseNameIsFound And TableIsFound Then
-                                    GetRptSorting(strPropertyLine, PageNumber, strSort, strSortOrder)
+                                    GetRptSorting(strPropertyLine, EqualsPos, strSort, strSortOrder)
                                     If Not strSort = "Κανένα" Then
                                         mydatacolumn = New DataColumn()
                                         For Each mydatacolumn In _objTable.Columns
@@ -228,7 +228,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "Title"
-                                If GetRptTitle(strPropertyLine, PageNumber, TitleProperty) Then
+                                If GetRptTitle(strPropertyLine, EqualsPos, TitleProperty) Then
                                     _rptTitle.Title = TitleProperty.Title
                                     _rptTitle.TitleFormat = New clsPrinting.FormatPrint(TitleProperty.TitleFormat)
                                     txtReportTitle.Text = _rptTitle.Title
@@ -240,7 +240,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "AutoAA"
-                                If GetRptAutoAA(strPropertyLine, PageNumber, AutoAAProperty) Then
+                                If GetRptAutoAA(strPropertyLine, EqualsPos, AutoAAProperty) Then
                                     _rptAutoAA.Enabled = AutoAAProperty.Enabled
                                     _rptAutoAA.StartFrom = AutoAAProperty.StartFrom
                                     _rptAutoAA.Details = New clsPrinting.ColumnPrintItem
@@ -253,7 +253,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "PrintHeaderFooterLines"
-                                If GetRptHeadFootLines(strPropertyLine, PageNumber, LineProperty) Then
+                                If GetRptHeadFootLines(strPropertyLine, EqualsPos, LineProperty) Then
                                     ' A new Pen is built from the parsed color and width, and the
                                     ' line height is derived from that width.
                                     _rptPensPrinting.PenForHeadFootLine = New Pen(LineProperty.Color, LineProperty.Width)
@@ -265,7 +265,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "PrintDetailLines"
-                                If GetRptPrintDetailLines(strPropertyLine, PageNumber, swProperty, DetailLineProperty) Then
+                                If GetRptPrintDetailLines(strPropertyLine, EqualsPos, swProperty, DetailLineProperty) Then
                                     _rptPrintDetailLine = swProperty
                                     _rptPensPrinting.PenForDetailLine = New Pen(DetailLineProperty.Color, DetailLineProperty.Width)
                                     _rptPensPrinting.PenForDetailLine.DashStyle = DetailLineProperty.DashStyle
@@ -278,7 +278,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "PrintDate"
-                                If GetRptPrintDate(strPropertyLine, PageNumber, PrintDateProperty) Then
+                                If GetRptPrintDate(strPropertyLine, EqualsPos, PrintDateProperty) Then
                                     _rptPrintDate.Enabled = PrintDateProperty.Enabled
                                     _rptPrintDate.DateLabel = PrintDateProperty.DateLabel
                                     _rptPrintDate.DateString = PrintDateProperty.DateString
@@ -290,7 +290,7 @@ Partial Public Class RptGenerator
                                     RaiseEvent OnErrorRptGenerator()
                                 End If
                             Case "PrintPageNumber"
-                                If GetRptPrintPageNumber(strPropertyLine, PageNumber, PrintPageNumberProperty) Then
+                                If GetRptPrintPageNumber(strPropertyLine, EqualsPos, PrintPageNumberProperty) Then
                                     _rptPrintPageNumber.Enabled = PrintPageNumberProperty.Enabled
                                     _rptPrintPageNumber.PageLabel = PrintPageNumberProperty.PageLabel
                                     _rptPrintPageNumber.PageNumber = PrintPageNumberProperty.PageNumber
@@ -304,7 +304,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "Orientation"
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 If strProperty1.Length > 0 Then
                                     cboOrientation.SelectedIndex = IIf(strProperty1 = "1", 0, 1)
                                 End If
@@ -317,20 +317,20 @@ Partial Public Class RptGenerator
                                 PropRpt.Portrait = New System.Drawing.Printing.Margins
                                 ' The Margins object created on the previous line is replaced by
                                 ' this assignment. Only the parsed value is kept.
-                                PropRpt.Portrait = GetMarginsValue(strPropertyLine, PageNumber)
+                                PropRpt.Portrait = GetMarginsValue(strPropertyLine, EqualsPos)
                                 _CurrentMargins.Portrait = New System.Drawing.Printing.Margins
                                 _CurrentMargins.Portrait = PropRpt.Portrait
 
                             Case "Περιθώρια Landscape"
                                 PropRpt.Landscape = New System.Drawing.Printing.Margins
-                                PropRpt.Landscape = GetMarginsValue(strPropertyLine, PageNumber)
+                                PropRpt.Landscape = GetMarginsValue(strPropertyLine, EqualsPos)
                                 _CurrentMargins.Landscape = New System.Drawing.Printing.Margins
                                 _CurrentMargins.Landscape = PropRpt.Landscape
 
                             ' Both margin keys share one parser. The key read from the line
                             ' decides whether the left or the right setting receives the result.
                             Case "PrintVLineOnLeftMargin", "PrintVLineOnRightMargin"
-                                If GetRptPrintVLineOnMargins(strPropertyLine, PageNumber, swPrintVLineOnMargin, valVLineOnMargin) Then
+                                If GetRptPrintVLineOnMargins(strPropertyLine, EqualsPos, swPrintVLineOnMargin, valVLineOnMargin) Then
                                     If strProperty = "PrintVLineOnLeftMargin" Then
                                         _rptPrintVLineOnLeftMargin = swPrintVLineOnMargin
                                         _rptVLineOnLeftMargin = valVLineOnMargin
@@ -346,7 +346,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "PrintRemainingVerticalLinesOnMargins"
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 If strProperty1.Length > 0 Then
                                     ' Only the exact text "True" gives True. "true" or "1" give
                                     ' False.
@@ -354,19 +354,19 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "PrintLineOnFieldsOnly"
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 If strProperty1.Length > 0 Then
                                     _rptPrintLineOnFieldsOnly = IIf(strProperty1 = "True", True, False)
                                 End If
 
                             Case "PrintFooterLine"
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 If strProperty1.Length > 0 Then
                                     _rptPrintFooterLine = IIf(strProperty1 = "True", True, False)
                                 End If
 
                             Case "SpaceWidth"
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 ' IsNumeric accepts values beyond the Integer range. CInt then
                                 ' throws, and the Catch turns that into a failed load of the whole
                                 ' file.
@@ -375,7 +375,7 @@ Partial Public Class RptGenerator
                                 End If
 
                             Case "ZoomSkeleton"
-                                strProperty1 = GetPropertyValue(strPropertyLine, PageNumber)
+                                strProperty1 = GetPropertyValue(strPropertyLine, EqualsPos)
                                 If strProperty1.Length > 0 And IsNumeric(strProperty1) Then
                                     _ZoomSkeleton = CSng(strProperty1)
                                     ' The zoom is kept as a fraction but shown as a percentage.
@@ -423,12 +423,12 @@ Partial Public Class RptGenerator
             Dim PropertyString As String
             Dim StrSub As String
             Dim Len As Integer
-            Dim foo As Integer
+            Dim ctr As Integer
 
             PropertyString = ""
             Len = RptLine.Length
-            For foo = pos + 1 To Len
-                StrSub = RptLine.Substring(foo - 1, 1)
+            For ctr = pos + 1 To Len
+                StrSub = RptLine.Substring(ctr - 1, 1)
                 PropertyString &= StrSub
             Next
             Return PropertyString

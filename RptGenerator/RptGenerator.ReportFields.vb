@@ -87,8 +87,8 @@ Partial Public Class RptGenerator
             .Fldname = LstTableFields.Items(ListIndex)
 
             ' Άντληση πληροφοριών για το συγκεκριμένο πεδίο από τη δομή του πίνακα
-            _c = New DataColumn
-            _c = _objTable.Columns.Item(.Fldname)
+            _objColumn = New DataColumn
+            _objColumn = _objTable.Columns.Item(.Fldname)
 
             .FormatDetails = New clsPrinting.ColumnPrintItem
             .FormatDetails.ColumnName = .Fldname
@@ -96,7 +96,7 @@ Partial Public Class RptGenerator
             .FormatDetails.HeaderFormat = New clsPrinting.FormatPrint(_DefaultsHeader)
             .FormatDetails.DetailFormat = New clsPrinting.FormatPrint(_DefaultsContent)
 
-            .FldType = _c.DataType.ToString
+            .FldType = _objColumn.DataType.ToString
 
             Select Case .FldType.ToUpper
                 Case "SYSTEM.CHAR", "SYSTEM.STRING"
@@ -167,7 +167,7 @@ Partial Public Class RptGenerator
             .FormatDetails.SampleText = .Signs
         End With
 
-        _c.Dispose()
+        _objColumn.Dispose()
 
 
     End Sub

@@ -140,7 +140,7 @@ Partial Public Class RptGenerator
     Dim _rptPrintLineOnFieldsOnly As Boolean
     Dim _rptPrintRemainingVerticalLinesOnMargins As Boolean
 
-    Dim _c As DataColumn
+    Dim _objColumn As DataColumn
     'REPORT CRITERIA
     Dim rptCriteriaString As String
     'REPORT ORDER

@@ -168,7 +168,7 @@ Module RptHelpers
 
         Dim strs() As String
         Dim y As Integer
-        Dim linestyle As FontStyle
+        Dim fStyle As FontStyle
         Dim w2 As String
         strs = Styles.Split(","c)
         For y = 0 To strs.Length - 1
@@ -176,24 +176,24 @@ Module RptHelpers
             Select Case w2
                 Case "Κανονικά"
                     ' Resets all flags, so any bold or italic word before "Κανονικά" is lost.
-                    linestyle = FontStyle.Regular
+                    fStyle = FontStyle.Regular
                 Case "Έντονα"
                     ' Flags are combined by addition, so each word is expected at most once. A
                     ' repeated word adds its value a second time instead of leaving the flag set.
-                    linestyle = linestyle + FontStyle.Bold
+                    fStyle = fStyle + FontStyle.Bold
                 Case "Πλάγια"
-                    linestyle = linestyle + FontStyle.Italic
+                    fStyle = fStyle + FontStyle.Italic
                 Case "Διαγραφής"
-                    linestyle = linestyle + FontStyle.Strikeout
+                    fStyle = fStyle + FontStyle.Strikeout
                 Case "Υπογράμμιση"
-                    linestyle = linestyle + FontStyle.Underline
+                    fStyle = fStyle + FontStyle.Underline
                 Case Else
                     ' An unrecognised word also clears every flag gathered so far, not just its
                     ' own.
-                    linestyle = FontStyle.Regular
+                    fStyle = FontStyle.Regular
             End Select
         Next y
-        SetFontStyleFromGreekDescription = linestyle
+        SetFontStyleFromGreekDescription = fStyle
 
     End Function
 
