@@ -137,8 +137,8 @@ Partial Public Class RptGenerator
             Dim Decimals As Integer = CInt(TxtDecimalsRptField.Text)
             ' Only 0 to 4 decimals are accepted. Cancelling keeps focus in the box until the value
             ' is valid.
-            If Decimals < 0 Or Decimals > 4 Then
-                MsgBox("Δεν δώσατε έγκυρο αριθμό δεκαδικών ψηφίων. Πρέπει μεταξύ 0 και " & 4, MsgBoxStyle.Exclamation, "Λάθος αριθμός δεκαδικών ψηφίων")
+            If Decimals < 0 Or Decimals > MaxDecimals Then
+                MsgBox("Δεν δώσατε έγκυρο αριθμό δεκαδικών ψηφίων. Πρέπει μεταξύ 0 και " & MaxDecimals, MsgBoxStyle.Exclamation, "Λάθος αριθμός δεκαδικών ψηφίων")
                 e.Cancel = True
                 TxtDecimalsRptField.Select()
             Else
@@ -166,7 +166,7 @@ Partial Public Class RptGenerator
                 ' Date columns are held to a minimum width of 10. Assigning Value re-raises
                 ' ValueChanged, and the nested call sees 10 and stores it before this call
                 ' continues with the same value.
-                If .FormatDetails.DetailFormat.ContentFormatType = clsPrinting.FormatPrint.ContentFormatTypeEnum.DATEFORMAT AndAlso UpDownPlatos.Value < 10 Then UpDownPlatos.Value = 10
+                If .FormatDetails.DetailFormat.ContentFormatType = clsPrinting.FormatPrint.ContentFormatTypeEnum.DATEFORMAT AndAlso UpDownPlatos.Value < def_DatePlatos Then UpDownPlatos.Value = def_DatePlatos
                 ' CByte is safe only while Maximum stays within 255. ResetReport sets it to 60.
                 .Platos = CByte(UpDownPlatos.Value)
                 .Signs = GetSignsInGrid(CurrentPosRptTable, .Platos)
@@ -532,7 +532,7 @@ Partial Public Class RptGenerator
             UpDownPlatos.Minimum = 0
             ' The width range of 0 to 60 keeps every CByte(UpDownPlatos.Value) conversion in
             ' range.
-            UpDownPlatos.Maximum = 60
+            UpDownPlatos.Maximum = MaxPlatos
             LblDatabaseName.Text = ""
             LblReportFileName.Text = ""
             cboTables.Items.Clear()

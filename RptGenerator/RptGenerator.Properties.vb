@@ -354,7 +354,7 @@ Partial Public Class RptGenerator
         'UpDownPlatos
         UpDownPlatos.Minimum = 1
         ' The width up-down accepts 1 to 60.
-        UpDownPlatos.Maximum = 60
+        UpDownPlatos.Maximum = MaxPlatos
 
         'cboZoomSkeleton
         FillComboZoomValues(cboZoomSkeleton)

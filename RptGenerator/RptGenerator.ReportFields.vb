@@ -118,7 +118,7 @@ Partial Public Class RptGenerator
                      "SYSTEM.UINT32", _
                      "SYSTEM.UINT64"
 
-                    .Platos = 6                                                'System.Byte ή System.Int16 ή System.Int32
+                    .Platos = def_IntegerPlatos                                'System.Byte ή System.Int16 ή System.Int32
                     .Decimals = 0
                     .HasThousandsDelim = False
                     .NbrThousandsDelim = 0
@@ -131,7 +131,7 @@ Partial Public Class RptGenerator
                      "SYSTEM.DECIMAL", _
                      "SYSTEM.DOUBLE"
                     'παραποίηση εμφάνισης δεκαδικών...
-                    .Platos = 9                                                'System.Single ή System.Decimalή System.Double
+                    .Platos = def_RealPlatos                                   'System.Single ή System.Decimalή System.Double
                     .Decimals = 2
                     .HasThousandsDelim = False
                     .NbrThousandsDelim = 0
@@ -151,7 +151,7 @@ Partial Public Class RptGenerator
                     .FormatDetails.MeasureColumnWidth = clsPrinting.ColumnPrintItem.MeasureColumnWidthEnum.NumberOfSigns
 
                 Case "SYSTEM.BOOLEAN"
-                    .Platos = 6                                                'εμφανίζει True ή False "Boolean"
+                    .Platos = def_BooleanPlatos                                'εμφανίζει True ή False "Boolean"
                     .Decimals = 0
                     .HasThousandsDelim = False
                     .NbrThousandsDelim = 0
@@ -479,11 +479,11 @@ Partial Public Class RptGenerator
 
         Try
             If cboTables.SelectedIndex < 0 Then
-                MsgBox("Δεν έχετε επιλέξει κάποιον πίνακα/ερώτημα", 64, "Επιλογή δεδομένων")
+                MsgBox("Δεν έχετε επιλέξει κάποιον πίνακα/ερώτημα", MsgBoxStyle.Information, "Επιλογή δεδομένων")
                 Return False
             End If
             If MaxRptTable < 0 Then
-                MsgBox("Δεν έχετε επιλέξει πεδία εκτύπωσης", 64, "Επιλογή δεδομένων")
+                MsgBox("Δεν έχετε επιλέξει πεδία εκτύπωσης", MsgBoxStyle.Information, "Επιλογή δεδομένων")
                 Return False
             End If
             Dim FldList As String = ""
