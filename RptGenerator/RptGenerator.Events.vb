@@ -215,8 +215,7 @@ Partial Public Class RptGenerator
 
     Private Sub btnUpdateGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateGrid.Click
         If CurrentPosRptTable > -1 Then
-            Dim FieldName As String = RptTable(CurrentPosRptTable).Fldname
-            DisplayRptFldProperties(FieldName)
+            DisplayRptFldProperties(RptTable(CurrentPosRptTable).Fldname)
         End If
         UpdateSkeleton()
     End Sub
@@ -265,14 +264,12 @@ Partial Public Class RptGenerator
     End Sub
 
     Private Sub cboZoomSkeleton_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cboZoomSkeleton.Validating
-        Dim ZoomValue As Object
         With cboZoomSkeleton
             If .Text.Length > 0 Then
                 Try
                     ' Text that is typed but not picked from the list is applied here. Text that
                     ' CInt cannot parse keeps focus in the combo.
-                    ZoomValue = CInt(.Text)
-                    PpvSkeletos.Zoom = ZoomValue / 100
+                    PpvSkeletos.Zoom = CInt(.Text) / 100
                     _ZoomSkeleton = PpvSkeletos.Zoom
                 Catch ex As Exception
                     MsgBox("Δεν δώσατε έγκυρη τιμή για zoom. Δώστε έναν αριθμό πάνω από το 0", MsgBoxStyle.Information, "Zoom σκελετού")

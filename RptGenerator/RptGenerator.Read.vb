@@ -421,15 +421,13 @@ Partial Public Class RptGenerator
                                         ByVal pos As Integer) As String
         Try
             Dim PropertyString As String
-            Dim StrSub As String
             Dim Len As Integer
             Dim ctr As Integer
 
             PropertyString = ""
             Len = RptLine.Length
             For ctr = pos + 1 To Len
-                StrSub = RptLine.Substring(ctr - 1, 1)
-                PropertyString &= StrSub
+                PropertyString &= RptLine.Substring(ctr - 1, 1)
             Next
             Return PropertyString
         Catch

@@ -191,7 +191,6 @@ Partial Public Class RptGenerator
                 .PensPrinting = _rptPensPrinting
                 .SpaceWidth = _rptSpaceWidth
                 .DisplayMessageWhenFieldIsOverMargin = _DisplayMessageWhenFieldIsOverMargin
-                Dim FldTypeStr As String
 
 
                 For j = 0 To MaxRpt - 1
@@ -204,8 +203,7 @@ Partial Public Class RptGenerator
                     ' Numeric formats are only translated for the real data reports. The skeleton
                     ' keeps Signs as literal text, so its sample values show the mask itself.
                     If whatReport = "DataReportPreview" Or whatReport = "DataReportPrint" Then
-                        FldTypeStr = RptTable(j).FldType.ToUpper
-                        Select Case FldTypeStr
+                        Select Case RptTable(j).FldType.ToUpper
                             ' The type name is compared in upper case on both sides, so the match
                             ' ignores case. Any type not listed keeps the detail format copied
                             ' from the field definition.
@@ -287,14 +285,12 @@ Partial Public Class RptGenerator
     Private Function GetNbrOfThousandsPoints(ByVal strSign As String) As Integer
         Dim i As Integer
         Dim NumOfThousands As Integer
-        Dim strDigit As String
 
         NumOfThousands = 0
         ' Every "." is counted wherever it appears. Example: "9.999.999" gives 2, and an empty
         ' string gives 0.
         For i = 0 To strSign.Length - 1
-            strDigit = strSign.Substring(i, 1)
-            If strDigit = "." Then
+            If strSign.Substring(i, 1) = "." Then
                 NumOfThousands = NumOfThousands + 1
             End If
         Next i

@@ -256,7 +256,6 @@ Partial Public Class RptGenerator
     Private Sub DisplayRptFldProperties(ByVal RptFld As String)
 
         Dim exists As Boolean
-        Dim strFieldType As String
 
         Try
             LblBooleanTranslate.Visible = False
@@ -278,8 +277,7 @@ Partial Public Class RptGenerator
 
                         TxtCaptionRptField.Text = .FormatDetails.HeaderText
                         UpDownPlatos.Value = .Platos
-                        strFieldType = .FldType.ToUpper
-                        Select Case strFieldType
+                        Select Case .FldType.ToUpper
                             Case "SYSTEM.SINGLE", _
                                  "SYSTEM.DECIMAL", _
                                  "SYSTEM.DOUBLE"

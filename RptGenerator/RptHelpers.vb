@@ -169,11 +169,9 @@ Module RptHelpers
         Dim strs() As String
         Dim y As Integer
         Dim fStyle As FontStyle
-        Dim w2 As String
         strs = Styles.Split(","c)
         For y = 0 To strs.Length - 1
-            w2 = strs(y).Trim
-            Select Case w2
+            Select Case strs(y).Trim
                 Case "Κανονικά"
                     ' Resets all flags, so any bold or italic word before "Κανονικά" is lost.
                     fStyle = FontStyle.Regular
@@ -335,8 +333,7 @@ Module RptHelpers
     ''' equal a listed colour.
     ''' </summary>
     Public Function GetReportColorFromColor(ByVal clr As System.Drawing.Color) As ColorsEnum
-        Dim strColorName As String = clr.Name
-        Select Case strColorName
+        Select Case clr.Name
             Case "Black"
                 Return ColorsEnum.Black
             Case "Maroon"
