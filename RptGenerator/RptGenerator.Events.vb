@@ -436,7 +436,7 @@ Partial Public Class RptGenerator
     Private Sub cboOrientation_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOrientation.SelectedIndexChanged
         If cboOrientation.SelectedIndex < 0 Then Exit Sub
         ' Index 0 means landscape, listed first as the PageOrientation setter expects. Others: portrait.
-        _PageOrientation = CInt(IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.LANDSCAPE, clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT))
+        _PageOrientation = CInt(IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.Landscape, clsPrinting.clsPrinting.PageOrientationEnum.Portrait))
         If _IsFirstTimeLoaded = False Then UpdateSkeleton()
     End Sub
 
@@ -445,13 +445,13 @@ Partial Public Class RptGenerator
         Dim DefaultMargins As New Margins
         ' Margins are kept separately for each orientation, and the dialog edits only the set for
         ' the current orientation.
-        CurrentMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT, _CurrentMargins.Portrait, _CurrentMargins.Landscape), Margins)
-        DefaultMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT, _DefaultMargins.Portrait, _DefaultMargins.Landscape), Margins)
+        CurrentMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.Portrait, _CurrentMargins.Portrait, _CurrentMargins.Landscape), Margins)
+        DefaultMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.Portrait, _DefaultMargins.Portrait, _DefaultMargins.Landscape), Margins)
         Dim frmMargins As New frmMargins(CurrentMargins, DefaultMargins)
         If frmMargins.ShowDialog = Windows.Forms.DialogResult.OK Then
             CurrentMargins = New Margins
             CurrentMargins = frmMargins.NewMargins
-            If _PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT Then
+            If _PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.Portrait Then
                 _CurrentMargins.Portrait = New Margins
                 _CurrentMargins.Portrait = CurrentMargins
             Else
