@@ -1,13 +1,10 @@
 Option Explicit On
 Imports System.Data.SqlClient
 Imports SortControl.SortControl
-Imports SortControl.TypOnErrorSorting
 Imports CriteriaControl.CriteriaControl
-Imports CriteriaControl.AutoFieldProperty
 Imports System.Drawing.Printing
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 
 #Region " Windows Form Designer generated code "

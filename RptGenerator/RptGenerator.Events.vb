@@ -2,7 +2,6 @@ Imports System.Data.OleDb
 Imports System.Drawing.Printing
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 #Region " Event handles "
 
@@ -138,8 +137,8 @@ Partial Public Class RptGenerator
             Dim Decimals As Integer = CInt(TxtDecimalsRptField.Text)
             ' Only 0 to 4 decimals are accepted. Cancelling keeps focus in the box until the value
             ' is valid.
-            If Decimals < 0 Or Decimals > 4 Then
-                MsgBox("Δεν δώσατε έγκυρο αριθμό δεκαδικών ψηφίων. Πρέπει μεταξύ 0 και " & 4, MsgBoxStyle.Exclamation, "Λάθος αριθμός δεκαδικών ψηφίων")
+            If Decimals < 0 Or Decimals > MaxDecimals Then
+                MsgBox("Δεν δώσατε έγκυρο αριθμό δεκαδικών ψηφίων. Πρέπει μεταξύ 0 και " & MaxDecimals, MsgBoxStyle.Exclamation, "Λάθος αριθμός δεκαδικών ψηφίων")
                 e.Cancel = True
                 TxtDecimalsRptField.Select()
             Else
@@ -167,7 +166,7 @@ Partial Public Class RptGenerator
                 ' Date columns are held to a minimum width of 10. Assigning Value re-raises
                 ' ValueChanged, and the nested call sees 10 and stores it before this call
                 ' continues with the same value.
-                If .FormatDetails.DetailFormat.ContentFormatType = clsPrinting.FormatPrint.ContentFormatTypeEnum.DATEFORMAT AndAlso UpDownPlatos.Value < 10 Then UpDownPlatos.Value = 10
+                If .FormatDetails.DetailFormat.ContentFormatType = clsPrinting.FormatPrint.ContentFormatTypeEnum.DATEFORMAT AndAlso UpDownPlatos.Value < def_DatePlatos Then UpDownPlatos.Value = def_DatePlatos
                 ' CByte is safe only while Maximum stays within 255. ResetReport sets it to 60.
                 .Platos = CByte(UpDownPlatos.Value)
                 .Signs = GetSignsInGrid(CurrentPosRptTable, .Platos)
@@ -216,8 +215,7 @@ Partial Public Class RptGenerator
 
     Private Sub btnUpdateGrid_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpdateGrid.Click
         If CurrentPosRptTable > -1 Then
-            Dim FieldName As String = RptTable(CurrentPosRptTable).Fldname
-            DisplayRptFldProperties(FieldName)
+            DisplayRptFldProperties(RptTable(CurrentPosRptTable).Fldname)
         End If
         UpdateSkeleton()
     End Sub
@@ -266,14 +264,12 @@ Partial Public Class RptGenerator
     End Sub
 
     Private Sub cboZoomSkeleton_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cboZoomSkeleton.Validating
-        Dim ZoomValue As Object
         With cboZoomSkeleton
             If .Text.Length > 0 Then
                 Try
                     ' Text that is typed but not picked from the list is applied here. Text that
                     ' CInt cannot parse keeps focus in the combo.
-                    ZoomValue = CInt(.Text)
-                    PpvSkeletos.Zoom = ZoomValue / 100
+                    PpvSkeletos.Zoom = CInt(.Text) / 100
                     _ZoomSkeleton = PpvSkeletos.Zoom
                 Catch ex As Exception
                     MsgBox("Δεν δώσατε έγκυρη τιμή για zoom. Δώστε έναν αριθμό πάνω από το 0", MsgBoxStyle.Information, "Zoom σκελετού")
@@ -440,7 +436,7 @@ Partial Public Class RptGenerator
     Private Sub cboOrientation_SelectedIndexChanged_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOrientation.SelectedIndexChanged
         If cboOrientation.SelectedIndex < 0 Then Exit Sub
         ' Index 0 means landscape, listed first as the PageOrientation setter expects. Others: portrait.
-        _PageOrientation = CInt(IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.LANDSCAPE, clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT))
+        _PageOrientation = CInt(IIf(cboOrientation.SelectedIndex = 0, clsPrinting.clsPrinting.PageOrientationEnum.Landscape, clsPrinting.clsPrinting.PageOrientationEnum.Portrait))
         If _IsFirstTimeLoaded = False Then UpdateSkeleton()
     End Sub
 
@@ -449,13 +445,13 @@ Partial Public Class RptGenerator
         Dim DefaultMargins As New Margins
         ' Margins are kept separately for each orientation, and the dialog edits only the set for
         ' the current orientation.
-        CurrentMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT, _CurrentMargins.Portrait, _CurrentMargins.Landscape), Margins)
-        DefaultMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT, _DefaultMargins.Portrait, _DefaultMargins.Landscape), Margins)
+        CurrentMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.Portrait, _CurrentMargins.Portrait, _CurrentMargins.Landscape), Margins)
+        DefaultMargins = CType(IIf(_PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.Portrait, _DefaultMargins.Portrait, _DefaultMargins.Landscape), Margins)
         Dim frmMargins As New frmMargins(CurrentMargins, DefaultMargins)
         If frmMargins.ShowDialog = Windows.Forms.DialogResult.OK Then
             CurrentMargins = New Margins
             CurrentMargins = frmMargins.NewMargins
-            If _PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.PORTRAIT Then
+            If _PageOrientation = clsPrinting.clsPrinting.PageOrientationEnum.Portrait Then
                 _CurrentMargins.Portrait = New Margins
                 _CurrentMargins.Portrait = CurrentMargins
             Else
@@ -533,7 +529,7 @@ Partial Public Class RptGenerator
             UpDownPlatos.Minimum = 0
             ' The width range of 0 to 60 keeps every CByte(UpDownPlatos.Value) conversion in
             ' range.
-            UpDownPlatos.Maximum = 60
+            UpDownPlatos.Maximum = MaxPlatos
             LblDatabaseName.Text = ""
             LblReportFileName.Text = ""
             cboTables.Items.Clear()

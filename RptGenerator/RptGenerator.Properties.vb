@@ -5,7 +5,6 @@ Imports CriteriaControl
 Imports System.Data
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
     Private WithEvents CriteriaReport As CriteriaControl.CriteriaControl
     Dim _IsFirstTimeLoaded As Boolean = True    ' indicates first time form load
@@ -355,7 +354,7 @@ Partial Public Class RptGenerator
         'UpDownPlatos
         UpDownPlatos.Minimum = 1
         ' The width up-down accepts 1 to 60.
-        UpDownPlatos.Maximum = 60
+        UpDownPlatos.Maximum = MaxPlatos
 
         'cboZoomSkeleton
         FillComboZoomValues(cboZoomSkeleton)

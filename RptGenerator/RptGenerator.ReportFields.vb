@@ -1,5 +1,4 @@
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
 
 #Region " Private & Public Members "
 
@@ -88,8 +87,8 @@ Partial Public Class RptGenerator
             .Fldname = LstTableFields.Items(ListIndex)
 
             ' Άντληση πληροφοριών για το συγκεκριμένο πεδίο από τη δομή του πίνακα
-            _c = New DataColumn
-            _c = _objTable.Columns.Item(.Fldname)
+            _objColumn = New DataColumn
+            _objColumn = _objTable.Columns.Item(.Fldname)
 
             .FormatDetails = New clsPrinting.ColumnPrintItem
             .FormatDetails.ColumnName = .Fldname
@@ -97,7 +96,7 @@ Partial Public Class RptGenerator
             .FormatDetails.HeaderFormat = New clsPrinting.FormatPrint(_DefaultsHeader)
             .FormatDetails.DetailFormat = New clsPrinting.FormatPrint(_DefaultsContent)
 
-            .FldType = _c.DataType.ToString
+            .FldType = _objColumn.DataType.ToString
 
             Select Case .FldType.ToUpper
                 Case "SYSTEM.CHAR", "SYSTEM.STRING"
@@ -119,7 +118,7 @@ Partial Public Class RptGenerator
                      "SYSTEM.UINT32", _
                      "SYSTEM.UINT64"
 
-                    .Platos = 6                                                'System.Byte ή System.Int16 ή System.Int32
+                    .Platos = def_IntegerPlatos                                'System.Byte ή System.Int16 ή System.Int32
                     .Decimals = 0
                     .HasThousandsDelim = False
                     .NbrThousandsDelim = 0
@@ -132,7 +131,7 @@ Partial Public Class RptGenerator
                      "SYSTEM.DECIMAL", _
                      "SYSTEM.DOUBLE"
                     'παραποίηση εμφάνισης δεκαδικών...
-                    .Platos = 9                                                'System.Single ή System.Decimalή System.Double
+                    .Platos = def_RealPlatos                                   'System.Single ή System.Decimalή System.Double
                     .Decimals = 2
                     .HasThousandsDelim = False
                     .NbrThousandsDelim = 0
@@ -152,7 +151,7 @@ Partial Public Class RptGenerator
                     .FormatDetails.MeasureColumnWidth = clsPrinting.ColumnPrintItem.MeasureColumnWidthEnum.NumberOfSigns
 
                 Case "SYSTEM.BOOLEAN"
-                    .Platos = 6                                                'εμφανίζει True ή False "Boolean"
+                    .Platos = def_BooleanPlatos                                'εμφανίζει True ή False "Boolean"
                     .Decimals = 0
                     .HasThousandsDelim = False
                     .NbrThousandsDelim = 0
@@ -168,7 +167,7 @@ Partial Public Class RptGenerator
             .FormatDetails.SampleText = .Signs
         End With
 
-        _c.Dispose()
+        _objColumn.Dispose()
 
 
     End Sub
@@ -257,7 +256,6 @@ Partial Public Class RptGenerator
     Private Sub DisplayRptFldProperties(ByVal RptFld As String)
 
         Dim exists As Boolean
-        Dim strFieldType As String
 
         Try
             LblBooleanTranslate.Visible = False
@@ -279,8 +277,7 @@ Partial Public Class RptGenerator
 
                         TxtCaptionRptField.Text = .FormatDetails.HeaderText
                         UpDownPlatos.Value = .Platos
-                        strFieldType = .FldType.ToUpper
-                        Select Case strFieldType
+                        Select Case .FldType.ToUpper
                             Case "SYSTEM.SINGLE", _
                                  "SYSTEM.DECIMAL", _
                                  "SYSTEM.DOUBLE"
@@ -480,11 +477,11 @@ Partial Public Class RptGenerator
 
         Try
             If cboTables.SelectedIndex < 0 Then
-                MsgBox("Δεν έχετε επιλέξει κάποιον πίνακα/ερώτημα", 64, "Επιλογή δεδομένων")
+                MsgBox("Δεν έχετε επιλέξει κάποιον πίνακα/ερώτημα", MsgBoxStyle.Information, "Επιλογή δεδομένων")
                 Return False
             End If
             If MaxRptTable < 0 Then
-                MsgBox("Δεν έχετε επιλέξει πεδία εκτύπωσης", 64, "Επιλογή δεδομένων")
+                MsgBox("Δεν έχετε επιλέξει πεδία εκτύπωσης", MsgBoxStyle.Information, "Επιλογή δεδομένων")
                 Return False
             End If
             Dim FldList As String = ""

@@ -5,15 +5,6 @@ Imports clsPrinting
 #End Region
 
 Partial Public Class RptGenerator
-    Inherits System.Windows.Forms.UserControl
-
-#Region " Constants "
-
-#End Region
-
-#Region " Module Level Variables "
-
-#End Region
 
 #Region " Private Methods "
 

@@ -1,4 +1,4 @@
-Module Module1
+Module RptHelpers
     ''' <summary>
     ''' Separator placed between the parts of every property description built below. Font style
     ''' words inside one part are joined with a literal ", " instead, so both levels of the text use
@@ -168,32 +168,30 @@ Module Module1
 
         Dim strs() As String
         Dim y As Integer
-        Dim linestyle As FontStyle
-        Dim w2 As String
+        Dim fStyle As FontStyle
         strs = Styles.Split(","c)
         For y = 0 To strs.Length - 1
-            w2 = strs(y).Trim
-            Select Case w2
+            Select Case strs(y).Trim
                 Case "Κανονικά"
                     ' Resets all flags, so any bold or italic word before "Κανονικά" is lost.
-                    linestyle = FontStyle.Regular
+                    fStyle = FontStyle.Regular
                 Case "Έντονα"
                     ' Flags are combined by addition, so each word is expected at most once. A
                     ' repeated word adds its value a second time instead of leaving the flag set.
-                    linestyle = linestyle + FontStyle.Bold
+                    fStyle = fStyle + FontStyle.Bold
                 Case "Πλάγια"
-                    linestyle = linestyle + FontStyle.Italic
+                    fStyle = fStyle + FontStyle.Italic
                 Case "Διαγραφής"
-                    linestyle = linestyle + FontStyle.Strikeout
+                    fStyle = fStyle + FontStyle.Strikeout
                 Case "Υπογράμμιση"
-                    linestyle = linestyle + FontStyle.Underline
+                    fStyle = fStyle + FontStyle.Underline
                 Case Else
                     ' An unrecognised word also clears every flag gathered so far, not just its
                     ' own.
-                    linestyle = FontStyle.Regular
+                    fStyle = FontStyle.Regular
             End Select
         Next y
-        SetFontStyleFromGreekDescription = linestyle
+        SetFontStyleFromGreekDescription = fStyle
 
     End Function
 
@@ -335,8 +333,7 @@ Module Module1
     ''' equal a listed colour.
     ''' </summary>
     Public Function GetReportColorFromColor(ByVal clr As System.Drawing.Color) As ColorsEnum
-        Dim strColorName As String = clr.Name
-        Select Case strColorName
+        Select Case clr.Name
             Case "Black"
                 Return ColorsEnum.Black
             Case "Maroon"
